@@ -1,0 +1,40 @@
+Public Class Fm_about
+    Private Sub about_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        Me.SetStyle(ControlStyles.DoubleBuffer, True)
+        Me.SetStyle(ControlStyles.UserPaint, True)
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint, True)
+        ' Going through My.Forms creates Fm_start if it is not open, so SoftName must already be
+        ' set there.
+        Lb_softname.Text = My.Forms.Fm_start.SoftName
+        lb_vesion.Text = "v" & My.Forms.Fm_start.SoftVersion
+        ' Only a DKRS value of exactly 1 shows as registered; any other value falls to the
+        ' unregistered text.
+        If My.Forms.Fm_main.DKRS = 1 Then
+            L_reg.Text = "授权:已注册"
+        Else
+            L_reg.Text = "授权:未注册"
+        End If
+        L_reg.Select()
+    End Sub
+
+    Private Sub Link_email_LinkClicked_1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Link_email.LinkClicked
+        ' The target is fixed here, not read from the link's text, so change both together.
+        Dim url As String = "mailto:contact@lotterytools.example"
+        System.Diagnostics.Process.Start(url)
+    End Sub
+
+    Private Sub Link_web_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Link_web.LinkClicked
+        Dim url As String = "http://www.lotterytools.example"
+        System.Diagnostics.Process.Start(url)
+    End Sub
+
+    Private Sub Link_taobao_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Link_taobao.LinkClicked
+        Dim url As String = "http://taobao.lotterytools.example"
+        System.Diagnostics.Process.Start(url)
+    End Sub
+
+    Private Sub Link_paipai_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        Dim url As String = "http://paipai.lotterytools.example/12345678"
+        System.Diagnostics.Process.Start(url)
+    End Sub
+End Class
