@@ -95,7 +95,7 @@ Partial Class Fm_start
         Me.TableAdapterManager.kgdTableAdapter = Me.KgdTableAdapter
         Me.TableAdapterManager.kgxTableAdapter = Me.KgxTableAdapter
         Me.TableAdapterManager.khbTableAdapter = Me.KhbTableAdapter
-        Me.TableAdapterManager.khebeiTableAdapter = Nothing
+        Me.TableAdapterManager.khebeiTableAdapter = Me.KhebeiTableAdapter
         Me.TableAdapterManager.kjsTableAdapter = Me.KjsTableAdapter
         Me.TableAdapterManager.kjxTableAdapter = Me.KjxTableAdapter
         Me.TableAdapterManager.klnTableAdapter = Me.KlnTableAdapter

@@ -148,7 +148,7 @@ Public Class Fm_start
         Dim vison As String = Fm_reg.T_regcodes.Text
         reg1 = KFUN.F_softVesionUpName(Lotkd)
         path = "software\microsoft\windows\CurrentVersion\" & reg1 & "\version"
-        Dim regkey As String = "hkey_local_machine\software\microsoft\windows\CurrentVersion\" & reg1 & "\version"
+        Dim regkey As String = "HKEY_LOCAL_MACHINE\software\microsoft\windows\CurrentVersion\" & reg1 & "\version"
         Dim url As String = "http://203.0.113.10:8011/softupdate/regblack.htm"
         Dim vison1 As String = ""
         Dim regex1, regex2, regex3 As String
