@@ -26,6 +26,7 @@ Partial Class Fm_main
         Me.Ts1 = New System.Windows.Forms.ToolStrip()
         Me.Tool_key = New System.Windows.Forms.ToolStripButton()
         Me.Tool_about = New System.Windows.Forms.ToolStripButton()
+        Me.Tool_up = New System.Windows.Forms.ToolStripButton()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Cmb_lot = New System.Windows.Forms.ComboBox()
@@ -40,12 +41,19 @@ Partial Class Fm_main
         '
         'Ts1
         '
-        Me.Ts1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Tool_key, Me.Tool_about})
+        Me.Ts1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Tool_up, Me.Tool_key, Me.Tool_about})
         Me.Ts1.Location = New System.Drawing.Point(0, 0)
         Me.Ts1.Name = "Ts1"
         Me.Ts1.Size = New System.Drawing.Size(464, 25)
         Me.Ts1.TabIndex = 0
         Me.Ts1.Text = "ToolStrip1"
+        '
+        'Tool_up
+        '
+        Me.Tool_up.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.Tool_up.Name = "Tool_up"
+        Me.Tool_up.Size = New System.Drawing.Size(57, 22)
+        Me.Tool_up.Text = "更新数据"
         '
         'Tool_key
         '
@@ -133,6 +141,7 @@ Partial Class Fm_main
     Friend WithEvents Ts1 As System.Windows.Forms.ToolStrip
     Friend WithEvents Tool_key As System.Windows.Forms.ToolStripButton
     Friend WithEvents Tool_about As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Tool_up As System.Windows.Forms.ToolStripButton
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Cmb_lot As System.Windows.Forms.ComboBox

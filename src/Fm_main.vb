@@ -1,3 +1,5 @@
+Imports System.Text.RegularExpressions
+
 Public Class Fm_main
     Dim KFUN As New KFUN
     ' 1 = registered. Nothing sets it: registration always refuses (Fm_reg.Btn_rg1_Click).
@@ -30,6 +32,33 @@ Public Class Fm_main
     End Sub
 
     Private Sub Cmb_lot_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmb_lot.SelectedIndexChanged
+        S_newDraw()
+    End Sub
+
+    '=从数据页更新所选彩种的开奖=
+    Private Sub Tool_up_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_up.Click
+        Dim code As Integer = KFUN.F_reDataCode(Cmb_lot.Text)
+        Dim page As String
+        Try
+            page = New System.Net.WebClient().DownloadString(KFUN.F_upDataUrl(0)(code))
+        Catch ex As Exception
+            KFUN.S_MsgA("数据下载失败," & vbCrLf & "请检查网络连接后再试!")
+            Exit Sub
+        End Try
+        ' A draw: an issue of 7 or more digits, then five two-digit numbers, with only non-digits
+        ' (tags, spaces) between them.
+        Dim ms As MatchCollection = Regex.Matches(page, "(\d{7,})\D+(\d{2})\D+(\d{2})\D+(\d{2})\D+(\d{2})\D+(\d{2})(?!\d)")
+        If ms.Count = 0 Then
+            KFUN.S_MsgA("数据页中没有找到开奖数据!")
+            Exit Sub
+        End If
+        Dim tb As DataTable = Fm_start.F_dbTb()(code)
+        For Each m As Match In ms
+            If tb.Rows.Find(m.Groups(1).Value) Is Nothing Then
+                tb.Rows.Add(m.Groups(1).Value, m.Groups(2).Value & " " & m.Groups(3).Value & " " & m.Groups(4).Value & " " & m.Groups(5).Value & " " & m.Groups(6).Value)
+            End If
+        Next
+        Fm_start.S_upMDB()
         S_newDraw()
     End Sub
 
