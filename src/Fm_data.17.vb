@@ -233,7 +233,7 @@ Partial Public Class Fm_data
         f2 = c(hit)
         Return Trim(f2)
     End Function
-    Function F_JH_dan_B(ByVal str As String)
+    Function F_JH_Dan_115(ByVal str As String)
         Dim I, J As Integer
         Dim b(4) As String
         b(0) = "05" : b(1) = "01" : b(2) = "03" : b(3) = "04" : b(4) = "02"
@@ -264,6 +264,37 @@ Partial Public Class Fm_data
         Return Trim(f)
     End Function
 
+    Function F_JH_Dan_155(ByVal str As String)
+        Dim I, J As Integer
+        Dim b(6) As String
+        b(0) = "04" : b(1) = "07" : b(2) = "02" : b(3) = "05" : b(4) = "01" : b(5) = "06" : b(6) = "03"
+        Dim c(7) As String
+        c(0) = "12" : c(1) = "09" : c(2) = "15" : c(3) = "10" : c(4) = "08" : c(5) = "13" : c(6) = "11" : c(7) = "14"
+        Dim hit(1) As Integer
+        Dim f, f1, f2 As String
+        f1 = "63496962869846765947781893542585821244822499949668163249101221297237634456266683473836647524295038112458937133199573734132"
+        f2 = ""
+        For I = 1 To f1.Length
+            For J = 1 To str.Length
+                If J > I Then
+                    f2 = f2 & Mid(f1, I, 1) & Mid(str, J, 1)
+                End If
+            Next
+        Next
+        ' hit(0) picks one of the seven entries of b (01 to 07) with Mod 7, and hit(1) one of the
+        ' eight entries of c (08 to 15) with Mod 8.
+        For I = 4 To f2.Length - 3
+            hit(0) = hit(0) + Val(Mid(f2, I, 1))
+        Next
+        For I = f2.Length - 5 To 33 Step -1
+            hit(1) = hit(1) + Val(Mid(f2, I, 1))
+        Next
+        hit(0) = hit(0) Mod 7
+        hit(1) = hit(1) Mod 8
+        f = b(hit(0)) & " " & c(hit(1))
+        Return Trim(f)
+    End Function
+
     Function F_JH_kuadu_A(ByVal str As String)  '	跨度
         Dim I, J As Integer
         Dim hit As Integer = 0
@@ -289,6 +320,30 @@ Partial Public Class Fm_data
 
     End Function
 
+    Function F_JH_kuadu_B(ByVal str As String)  '	跨度
+        Dim I, J As Integer
+        Dim hit As Integer = 0
+        Dim b(5) As String
+        b(0) = "8" : b(1) = "6" : b(2) = "10" : b(3) = "5" : b(4) = "9" : b(5) = "7"
+        Dim f1, f2 As String
+        f1 = "698752227373396357781637626748614337979668744389518627394381621786544769472459237386166784452213699427973459239537196"
+        f2 = ""
+        For I = 1 To f1.Length
+            For J = 1 To str.Length
+                If J > I Then
+                    f2 = f2 & Mid(f1, I, 1) & Mid(str, J, 1)
+                End If
+            Next
+        Next
+        For I = f2.Length - 4 To 30 Step -1
+            hit = hit + Val(Mid(f2, I, 1))
+        Next
+        ' Mod 6 matches the six entries of b, the 11-ball spans 5 to 10.
+        hit = hit Mod 6
+        f2 = b(hit)
+        Return Trim(f2)
+    End Function
+
 
     Function F_JH_scat_A(ByVal str As String) As Object '三砸特色(直选试机号，换行0。组选试机号，号码和值 和值求余6取值和法则表
 
@@ -311,6 +366,33 @@ Partial Public Class Fm_data
             hit = hit + Val(Mid(c, I, 1))
         Next
         hit = hit Mod 6
+        e = ""
+        e = b(hit)
+        Return e
+    End Function
+
+    Function F_JH_scat_B(ByVal str As String) As Object '散度
+
+        Dim I, J As Integer
+        Dim hit As Integer = 0
+        Dim b(4) As String
+        ' An 11-ball draw has a scatter of 1 to 7; b holds 1 to 5.
+        b(0) = "3" : b(1) = "2" : b(2) = "5" : b(3) = "1" : b(4) = "4"
+        Dim c As String
+        Dim d, e As String
+        d = "9116679272845788934593647112317886618857971447437685143949112174161896519551392868277133325917303333254253771135766"
+        c = ""
+        For I = 1 To d.Length
+            For J = 1 To str.Length
+                If J > I Then
+                    c = c & Mid(d, I, 1) & Mid(str, J, 1)
+                End If
+            Next
+        Next
+        For I = 9 To c.Length - 3
+            hit = hit + Val(Mid(c, I, 1))
+        Next
+        hit = hit Mod 5
         e = ""
         e = b(hit)
         Return e
@@ -343,6 +425,32 @@ Partial Public Class Fm_data
         Return Trim(f2)
     End Function
 
+    Function F_JH_jianju_B(ByVal str As String)  '间距
+        Dim I, J As Integer
+        Dim hit As Integer = 0
+        Dim b(4) As String
+        ' b holds "2" to "6", one entry per remainder of Mod 5; an 11-ball draw has 0 to 6.
+        For I = 0 To 4
+            b(I) = (I + 2).ToString
+        Next
+        Dim f1, f2 As String
+        f1 = "51592229559245515388536728536745497793182139641664644659484189721596861319163196297378280579715287"
+        f2 = ""
+        For I = 1 To f1.Length
+            For J = 1 To str.Length
+                If J > I Then
+                    f2 = f2 & Mid(f1, I, 1) & Mid(str, J, 1)
+                End If
+            Next
+        Next
+        For I = f2.Length - 5 To 16 Step -1
+            hit = hit + Val(Mid(f2, I, 1))
+        Next
+        hit = hit Mod 5
+        f2 = b(hit)
+        Return Trim(f2)
+    End Function
+
     Function F_JH_hew_A(ByVal str As String)  '合尾
         Dim I, J As Integer
         Dim hit As Integer = 0
@@ -357,6 +465,27 @@ Partial Public Class Fm_data
             Next
         Next
         For I = f2.Length - 6 To 7 Step -1
+            hit = hit + Val(Mid(f2, I, 1))
+        Next
+        hit = hit Mod 10
+        f2 = hit.ToString
+        Return Trim(f2)
+    End Function
+
+    Function F_JH_hew_B(ByVal str As String)  '合尾
+        Dim I, J As Integer
+        Dim hit As Integer = 0
+        Dim f1, f2 As String
+        f1 = "2772146688637216981974272171149188972937756813344870471193557542512119275474214306833961217219424631983644891575209464867"
+        f2 = ""
+        For I = 1 To f1.Length
+            For J = 1 To str.Length
+                If J > I Then
+                    f2 = f2 & Mid(f1, I, 1) & Mid(str, J, 1)
+                End If
+            Next
+        Next
+        For I = f2.Length - 3 To 11 Step -1
             hit = hit + Val(Mid(f2, I, 1))
         Next
         hit = hit Mod 10
@@ -379,6 +508,28 @@ Partial Public Class Fm_data
             Next
         Next
         For I = f2.Length - 4 To 46 Step -1
+            hit = hit + Val(Mid(f2, I, 1))
+        Next
+        hit = hit Mod 10
+        f2 = hit.ToString
+        Return Trim(f2)
+    End Function
+
+    Function F_JH_swhe_B(ByVal str As String)  '1/5合
+
+        Dim I, J As Integer
+        Dim hit As Integer = 0
+        Dim f1, f2 As String
+        f1 = "9542489528259234635485558553173592672568333894637295173026345796596851876186941437837849275871777732768655118971"
+        f2 = ""
+        For I = 1 To f1.Length
+            For J = 1 To str.Length
+                If J > I Then
+                    f2 = f2 & Mid(f1, I, 1) & Mid(str, J, 1)
+                End If
+            Next
+        Next
+        For I = 8 To f2.Length - 12
             hit = hit + Val(Mid(f2, I, 1))
         Next
         hit = hit Mod 10
@@ -414,6 +565,33 @@ Partial Public Class Fm_data
         Return Trim(f2)
     End Function
 
+    Function F_JH_24ca_B(ByVal str As String)  '24AC
+        Dim I, J As Integer
+        Dim hit As Integer = 0
+        Dim b(5) As String
+        ' b holds "2" to "7"; the 2nd and 4th of an 11-ball draw differ by 2 to 8.
+        For I = 0 To 5
+            b(I) = (I + 2).ToString
+        Next
+        Dim f1, f2 As String
+        f1 = "83384577698442829785519737631132755163887886848685266173657314776476946942311416658376915912383177"
+        f2 = ""
+        For I = 1 To f1.Length
+            For J = 1 To str.Length
+                If J > I Then
+                    ' As in F_JH_24ca_A, each pair puts the str character before the f1 digit.
+                    f2 = f2 & Mid(str, J, 1) & Mid(f1, I, 1)
+                End If
+            Next
+        Next
+        For I = 5 To 53
+            hit = hit + Val(Mid(f2, I, 1))
+        Next
+        hit = hit Mod 6
+        f2 = b(hit)
+        Return Trim(f2)
+    End Function
+
 
     Function F_JH_wwjihe_A(ByVal str As String) '万位与十位和
         Dim I, J As Integer
@@ -430,6 +608,28 @@ Partial Public Class Fm_data
             Next
         Next
         For I = f2.Length - 2 To 4 Step -1
+            hit = hit + Val(Mid(f2, I, 1))
+        Next
+        hit = hit Mod 10
+        f2 = hit.ToString
+        Return Trim(f2)
+    End Function
+
+    Function F_JH_wwjihe_B(ByVal str As String) '尾位积合
+        Dim I, J As Integer
+        Dim hit As Integer = 0
+        Dim f1, f2 As String
+
+        f1 = "686937457498773136372998969437138729591214563157238767513616819793434615436463077748891184268245974687777796167"
+        f2 = ""
+        For I = 1 To f1.Length
+            For J = 1 To str.Length
+                If J > I Then
+                    f2 = f2 & Mid(f1, I, 1) & Mid(str, J, 1)
+                End If
+            Next
+        Next
+        For I = f2.Length - 5 To 6 Step -1
             hit = hit + Val(Mid(f2, I, 1))
         Next
         hit = hit Mod 10
@@ -459,6 +659,34 @@ Partial Public Class Fm_data
         hit = hit Mod 10
         ' Mod 10 then Mod 6 folds remainders 6 to 9 onto 0 to 3, so b(0) to b(3) are twice as
         ' likely as b(4) and b(5).
+        hit = hit Mod 6
+        f = ""
+        f = b(hit)
+        Return Trim(f)
+    End Function
+
+    Function F_JH_zhong_B(ByVal str As String)  '中位
+        Dim I, J As Integer
+        Dim hit As Integer = 0
+        Dim b(5) As String
+        ' The middle number of an 11-ball draw is 03 to 09; b holds 04 to 09.
+        b(0) = "06" : b(1) = "04" : b(2) = "08" : b(3) = "05" : b(4) = "09" : b(5) = "07"
+        Dim f, f1, f2 As String
+
+        f1 = "2249751278198322598327622289367177196449449343194872203366929238323298691918891619571163575394981329796516814883234"
+        f2 = ""
+        For I = 1 To f1.Length
+            For J = 1 To str.Length
+                If J > I Then
+                    f2 = f2 & Mid(f1, I, 1) & Mid(str, J, 1)
+                End If
+            Next
+        Next
+        For I = 6 To f2.Length - 9
+            hit = hit + Val(Mid(f2, I, 1))
+        Next
+        hit = hit Mod 10
+        ' As in F_JH_zhong_A, Mod 10 then Mod 6 makes b(0) to b(3) twice as likely.
         hit = hit Mod 6
         f = ""
         f = b(hit)
@@ -503,6 +731,43 @@ Partial Public Class Fm_data
         Return Trim(f2)
     End Function
 
+    Function F_JH_cuwei_B(ByVal str As String)  '出尾
+        Dim I, J As Integer
+        Dim b(2) As String
+        b(0) = "1846" : b(1) = "092" : b(2) = "573"
+        Dim c(2) As Integer
+        Dim f1, f2 As String
+        f1 = "85834923237417167597789875714173517663113305225418632266351185368943498742249484158714836384278701323"
+        f2 = ""
+        For I = 1 To f1.Length
+            For J = 1 To str.Length
+                If J > I Then
+                    f2 = f2 & Mid(f1, I, 1) & Mid(str, J, 1)
+                End If
+            Next
+        Next
+        For I = 6 To f2.Length - 17
+            c(0) = c(0) + Val(Mid(f2, I, 1))
+        Next
+        For I = 3 To 52
+            c(1) = c(1) + Val(Mid(f2, I, 1))
+        Next
+        For I = f2.Length - 7 To 12 Step -1
+            c(2) = c(2) + Val(Mid(f2, I, 1))
+        Next
+        f2 = ""
+        ' One tail digit from each group of b: four in b(0), three in b(1) and b(2).
+        c(0) = c(0) Mod 4
+        For I = 1 To 2
+            c(I) = c(I) Mod 3
+        Next
+        For I = 0 To 2
+            f2 = f2 & Mid(b(I), c(I) + 1, 1)
+        Next
+        f2 = KFUN.F_sortstr(f2, 2)
+        Return Trim(f2)
+    End Function
+
     Function F_JH_swpd_A(ByVal str As String) '十位/个位
 
         Dim I, J As Integer
@@ -540,6 +805,41 @@ Partial Public Class Fm_data
         Return Trim(f)
     End Function
 
+    Function F_JH_swpd_B(ByVal str As String) '首/尾
+
+        Dim I, J As Integer
+        Dim a(1) As Integer
+        ' b holds the five likeliest first numbers of an 11-ball draw, c the five likeliest last.
+        Dim b(4) As String
+        b(0) = "02" : b(1) = "04" : b(2) = "01" : b(3) = "05" : b(4) = "03"
+        Dim c(4) As String
+        c(0) = "10" : c(1) = "08" : c(2) = "11" : c(3) = "07" : c(4) = "09"
+        Dim f, f1, f2 As String
+        f1 = "377636832174824196268252549829648327139495847947429642787249853657531422896815597734712233853648462371285"
+        f = ""
+        f2 = ""
+        For I = 1 To f1.Length
+            For J = 1 To str.Length
+                If J > I Then
+                    f2 = f2 & Mid(f1, I, 1) & Mid(str, J, 1)
+                End If
+            Next
+        Next
+        For I = 17 To f2.Length - 7
+            a(0) = a(0) + Val(Mid(f2, I, 1))
+        Next
+        For I = f2.Length - 6 To 9 Step -1
+            a(1) = a(1) + Val(Mid(f2, I, 1))
+        Next
+        For I = 0 To 1
+            a(I) = a(I) Mod 5
+        Next
+        f2 = b(a(0)) & " " & c(a(1))
+        f2 = KFUN.F_sortstr(f2, 1)
+        f = Mid(f2, 1, 2) & "/" & Mid(f2, 4, 2)
+        Return Trim(f)
+    End Function
+
     Function F_JH_jrb_A(ByVal str As String)
         Dim I, J As Integer
         Dim hit As Integer = 0
@@ -560,6 +860,29 @@ Partial Public Class Fm_data
             hit = hit + Val(Mid(f2, I, 1))
         Next
         ' Mod 5 matches the five ratios in b.
+        hit = hit Mod 5
+        Return Trim(b(hit))
+    End Function
+
+    Function F_JH_jrb_B(ByVal str As String)
+        Dim I, J As Integer
+        Dim hit As Integer = 0
+        ' Odd:even ratios of an 11-ball draw (six odd, five even numbers), without the single 0:5.
+        Dim b(4) As String
+        b(0) = "3:2" : b(1) = "1:4" : b(2) = "2:3" : b(3) = "5:0" : b(4) = "4:1"
+        Dim f1, f2 As String
+        f1 = "674323828183973154756126257452238611246359477778582918285417539884866731361286356295449719152861589512"
+        f2 = ""
+        For I = 1 To f1.Length
+            For J = 1 To str.Length
+                If J > I Then
+                    f2 = f2 & Mid(f1, I, 1) & Mid(str, J, 1)
+                End If
+            Next
+        Next
+        For I = 7 To f2.Length - 41
+            hit = hit + Val(Mid(f2, I, 1))
+        Next
         hit = hit Mod 5
         Return Trim(b(hit))
     End Function
@@ -587,6 +910,32 @@ Partial Public Class Fm_data
             hit = hit + Val(Mid(f2, I, 1))
         Next
         ' Mod 12 matches the twelve entries of b.
+        hit = hit Mod 12
+        Return Trim(b(hit))
+    End Function
+
+    Function F_JH_yushu_B(ByVal str As String)
+        Dim I, J As Integer
+        Dim hit As Integer = 0
+        ' Counts of remainders 0, 1 and 2 by 3. 11 balls give at most 3, 4 and 4; b keeps the
+        ' twelve splits with no count above 3.
+        Dim b(11) As String
+        b(0) = "122" : b(1) = "221" : b(2) = "113" : b(3) = "212" : b(4) = "032"
+        b(5) = "131" : b(6) = "023" : b(7) = "311" : b(8) = "203" : b(9) = "230"
+        b(10) = "302" : b(11) = "320"
+        Dim f1, f2 As String
+        f1 = "518567413163523645127639597539046828148312276852653745639661297376788926383798556119773644622418635125913623"
+        f2 = ""
+        For I = 1 To f1.Length
+            For J = 1 To str.Length
+                If J > I Then
+                    f2 = f2 & Mid(f1, I, 1) & Mid(str, J, 1)
+                End If
+            Next
+        Next
+        For I = f2.Length - 4 To 8 Step -1
+            hit = hit + Val(Mid(f2, I, 1))
+        Next
         hit = hit Mod 12
         Return Trim(b(hit))
     End Function
@@ -645,6 +994,164 @@ Partial Public Class Fm_data
         f3 = Mid(f2, 1, 2) & "/" & Mid(f2, 7, 2)
         f = Mid(f2, 4, 2) & "/" & Mid(f2, 10, 2)
         f2 = f3 & " " & f
+        Return Trim(f2)
+    End Function
+
+    Function F_JH_zuhe_B(ByVal str As String)   '组合
+        Dim I, J As Integer
+        Dim b(1) As String
+        b(0) = "03 09 01 06 11"
+        b(1) = "08 02 10 05 07 04"
+        Dim c(1) As Integer
+        Dim d(1) As String
+        Dim f1, f2 As String
+        f1 = "6479559917988968829464686853447282869464627516361167633665658961842847894589978766425669417892347124277831063453838569291111418"
+        f2 = ""
+        For I = 1 To f1.Length
+            For J = 1 To str.Length
+                If J > I Then
+                    f2 = f2 & Mid(f1, I, 1) & Mid(str, J, 1)
+                End If
+            Next
+        Next
+        For I = 4 To 36
+            c(0) = c(0) + Val(Mid(f2, I, 1))
+        Next
+        For I = f2.Length - 3 To 21 Step -1
+            c(1) = c(1) + Val(Mid(f2, I, 1))
+        Next
+        ' c(0) ranges 1 to 5 and c(1) 1 to 6, the entry counts of b(0) and b(1).
+        c(0) = c(0) Mod 5 + 1
+        c(1) = c(1) Mod 6 + 1
+        For I = 0 To c.Length - 1
+            d(I) = Mid(b(I), (c(I) - 1) * 2 + c(I), 2)
+        Next
+        f2 = KFUN.F_sortstr(d(0) & " " & d(1), 1)
+        ' One pair "nn/nn": for the 11-ball games the callers read only characters 1-2 and 4-5.
+        f2 = Mid(f2, 1, 2) & "/" & Mid(f2, 4, 2)
+        Return Trim(f2)
+    End Function
+
+    Function F_JH_hot_A(ByVal str As String)   '热号
+        Dim I, J As Integer
+        Dim b(4) As String
+        b(0) = "07 13 02"
+        b(1) = "11 04 15"
+        b(2) = "01 09 14"
+        b(3) = "06 12 03"
+        b(4) = "10 05 08"
+        Dim c(4) As Integer
+        Dim f1, f2 As String
+        f1 = "962714615888528518657208421413213487939872113052293798216592745446979745817379942191513553358599747"
+        f2 = ""
+        For I = 1 To f1.Length
+            For J = 1 To str.Length
+                If J > I Then
+                    f2 = f2 & Mid(f1, I, 1) & Mid(str, J, 1)
+                End If
+            Next
+        Next
+        For I = 2 To 40
+            c(0) = c(0) + Val(Mid(f2, I, 1))
+        Next
+        For I = f2.Length - 8 To 30 Step -1
+            c(1) = c(1) + Val(Mid(f2, I, 1))
+        Next
+        For I = 11 To 63
+            c(2) = c(2) + Val(Mid(f2, I, 1))
+        Next
+        For I = f2.Length - 2 To 4 Step -1
+            c(3) = c(3) + Val(Mid(f2, I, 1))
+        Next
+        For I = 6 To f2.Length - 27
+            c(4) = c(4) + Val(Mid(f2, I, 1))
+        Next
+        For I = 0 To c.Length - 1
+            c(I) = c(I) Mod 3 + 1
+        Next
+        f2 = ""
+        For I = 0 To c.Length - 1
+            f2 = f2 & Mid(b(I), (c(I) - 1) * 2 + c(I), 2) & " "
+        Next
+        ' One number from each group of b, as "nn nn nn nn nn" in ascending order.
+        f2 = KFUN.F_sortstr(Trim(f2), 1)
+        Return Trim(f2)
+    End Function
+
+    Function F_JH_hot_B(ByVal str As String)   '热号
+        Dim I, J As Integer
+        Dim b(4) As String
+        b(0) = "05 10"
+        b(1) = "02 08"
+        b(2) = "11 03"
+        b(3) = "07 01"
+        b(4) = "04 09 06"
+        Dim c(4) As Integer
+        Dim f1, f2 As String
+        f1 = "55422512878675268994237575274288563212573497115142375995332444986373655888244688748677523245167316159504865397879247445"
+        f2 = ""
+        For I = 1 To f1.Length
+            For J = 1 To str.Length
+                If J > I Then
+                    f2 = f2 & Mid(f1, I, 1) & Mid(str, J, 1)
+                End If
+            Next
+        Next
+        For I = 3 To 45
+            c(0) = c(0) + Val(Mid(f2, I, 1))
+        Next
+        For I = f2.Length - 5 To 27 Step -1
+            c(1) = c(1) + Val(Mid(f2, I, 1))
+        Next
+        For I = 14 To 66
+            c(2) = c(2) + Val(Mid(f2, I, 1))
+        Next
+        For I = f2.Length - 1 To 6 Step -1
+            c(3) = c(3) + Val(Mid(f2, I, 1))
+        Next
+        For I = 8 To f2.Length - 31
+            c(4) = c(4) + Val(Mid(f2, I, 1))
+        Next
+        ' b(0) to b(3) hold two numbers each and b(4) three.
+        For I = 0 To 3
+            c(I) = c(I) Mod 2 + 1
+        Next
+        c(4) = c(4) Mod 3 + 1
+        f2 = ""
+        For I = 0 To c.Length - 1
+            f2 = f2 & Mid(b(I), (c(I) - 1) * 2 + c(I), 2) & " "
+        Next
+        f2 = KFUN.F_sortstr(Trim(f2), 1)
+        Return Trim(f2)
+    End Function
+
+    Function F_gs_weikill(ByVal str As String, ByVal s As Integer)  '位杀
+        Dim I, J As Integer
+        Dim b(10) As String
+        b(0) = "07" : b(1) = "02" : b(2) = "10" : b(3) = "05" : b(4) = "11" : b(5) = "03"
+        b(6) = "08" : b(7) = "01" : b(8) = "06" : b(9) = "09" : b(10) = "04"
+        Dim c(1) As Integer
+        Dim f1, f2 As String
+        f1 = "4999939453687265988930734352252566432784213655164727822839971821246225455832856492721542656164238776681831789879781486"
+        f2 = ""
+        For I = 1 To f1.Length
+            For J = 1 To str.Length
+                If J > I Then
+                    f2 = f2 & Mid(f1, I, 1) & Mid(str, J, 1)
+                End If
+            Next
+        Next
+        ' s is the position, 1 to 3, and moves both ranges, so each position gets its own sums.
+        For I = 3 * s To f2.Length - 5 * s
+            c(0) = c(0) + Val(Mid(f2, I, 1))
+        Next
+        For I = f2.Length - 2 * s To 10 * s Step -1
+            c(1) = c(1) + Val(Mid(f2, I, 1))
+        Next
+        c(0) = c(0) Mod 11
+        c(1) = c(1) Mod 11
+        ' Two equal picks leave one number, so the result is "nn" or "nn nn".
+        f2 = KFUN.F_sortstr(b(c(0)) & " " & b(c(1)), 1)
         Return Trim(f2)
     End Function
 

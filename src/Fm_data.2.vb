@@ -5,7 +5,7 @@ Partial Public Class Fm_data
     ''' Dispatches the selected tree node to its view by exact node text. Every text is tested in
     ''' only one place, so at most one view opens per selection.
     ''' </summary>
-    Private Sub TVW_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub TVW_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TVW.AfterSelect
         ' VB array bounds are inclusive, so this holds four entries, 0 to 3.
         Dim upNodes(3) As String
         Dim i As Integer

@@ -277,7 +277,12 @@ Partial Public Class Fm_data
 
     End Sub
 
-    Private TblTZU As DataTable
+    ' Same routine for 15 balls: the tickets come from Balls and the bands from KFUN's lot 0.
+    Private Sub S_YC_KeyaWard_155()
+        S_YC_KeyaWard_115()
+    End Sub
+
+    Private TblTZU As New DataTable
     Private Sub S_Cln_Tzu()
         ' Reset drops the columns as well as the rows, so the column has to be added again.
         TblTZU.Reset()

@@ -8,7 +8,7 @@ Partial Public Class Fm_data
     Friend WithEvents TVW As System.Windows.Forms.TreeView
     Friend WithEvents Dgw_v As System.Windows.Forms.DataGridView
 
-    Dim KFUN As KFUN
+    Dim KFUN As New KFUN
 
     Public Datacode As Integer
     Private Balls As Integer
@@ -20,7 +20,8 @@ Partial Public Class Fm_data
     ''' Gainsboro-coloured row near the bottom of the grid. Only the views named in this list allow
     ''' marking. A trend view added to the menu must be added here too, or clicks on it do nothing.
     ''' </summary>
-    Private Sub Dgw_v_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub Dgw_v_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles Dgw_v.CellMouseUp
+        ' Runs on the mouse-up: Mono's grid raises CellClick before it selects the clicked cell.
         Dim x As Integer
         Dim s As Integer = 0
         Dim c1 As Integer = 0
@@ -155,7 +156,7 @@ Partial Public Class Fm_data
     ''' <summary>
     ''' Redraws the current view with the new number of draws.
     ''' </summary>
-    Private Sub Cmb_d_q_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Cmb_d_q_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmb_d_q.SelectedIndexChanged
         Dim s As String = Mid(lb_wn_data.Text, 6, lb_wn_data.Text.Length)
         S_changcLOT(s)
     End Sub
@@ -164,7 +165,7 @@ Partial Public Class Fm_data
     ''' Reloads data for the chosen lottery and rebuilds the menu for its data code. The current
     ''' view is kept if the new menu still offers it.
     ''' </summary>
-    Private Sub Cmb_d_lot_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Cmb_d_lot_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cmb_d_lot.SelectedIndexChanged
 
         Datacode = KFUN.F_reDataCode(Cmb_d_lot.Text)
 
@@ -218,6 +219,13 @@ Partial Public Class Fm_data
             lb_wn_data.Text = "当前显示:开奖走势"
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Shows the draws of the chosen lottery in Dgw_d; F_DataSource lists them by data code.
+    ''' </summary>
+    Private Sub S_DataSource()
+        Dgw_d.DataSource = Fm_start.F_DataSource()(Datacode)
     End Sub
 
     ''' <summary>

@@ -27,6 +27,7 @@ Partial Class Fm_main
         Me.Tool_key = New System.Windows.Forms.ToolStripButton()
         Me.Tool_about = New System.Windows.Forms.ToolStripButton()
         Me.Tool_up = New System.Windows.Forms.ToolStripButton()
+        Me.Tool_data = New System.Windows.Forms.ToolStripButton()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Cmb_lot = New System.Windows.Forms.ComboBox()
@@ -41,7 +42,7 @@ Partial Class Fm_main
         '
         'Ts1
         '
-        Me.Ts1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Tool_up, Me.Tool_key, Me.Tool_about})
+        Me.Ts1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Tool_up, Me.Tool_data, Me.Tool_key, Me.Tool_about})
         Me.Ts1.Location = New System.Drawing.Point(0, 0)
         Me.Ts1.Name = "Ts1"
         Me.Ts1.Size = New System.Drawing.Size(464, 25)
@@ -54,6 +55,13 @@ Partial Class Fm_main
         Me.Tool_up.Name = "Tool_up"
         Me.Tool_up.Size = New System.Drawing.Size(57, 22)
         Me.Tool_up.Text = "更新数据"
+        '
+        'Tool_data
+        '
+        Me.Tool_data.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.Tool_data.Name = "Tool_data"
+        Me.Tool_data.Size = New System.Drawing.Size(57, 22)
+        Me.Tool_data.Text = "数据分析"
         '
         'Tool_key
         '
@@ -142,6 +150,7 @@ Partial Class Fm_main
     Friend WithEvents Tool_key As System.Windows.Forms.ToolStripButton
     Friend WithEvents Tool_about As System.Windows.Forms.ToolStripButton
     Friend WithEvents Tool_up As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Tool_data As System.Windows.Forms.ToolStripButton
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Cmb_lot As System.Windows.Forms.ComboBox

@@ -62,6 +62,12 @@ Public Class Fm_main
         S_newDraw()
     End Sub
 
+    Private Sub Tool_data_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_data.Click
+        Fm_data.Show()
+        ' Cmb_d_lot's SelectedIndexChanged loads the lottery.
+        Fm_data.Cmb_d_lot.Text = Cmb_lot.Text
+    End Sub
+
     Private Sub Tool_key_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_key.Click
         Fm_reg.Show()
     End Sub

@@ -19,12 +19,12 @@ Public Class StartTests
 
     <Fact>
     Public Sub Load_FillsTheTablesFromTheDatabase()
-        F_exec("INSERT INTO `k155` (`s0`, `s1`) VALUES (?, ?)", "2026001", "01 05 09 12 15")
+        F_exec("INSERT INTO `kjs` (`s0`, `s1`) VALUES (?, ?)", "2026001", "01 05 09 10 11")
         F_exec("INSERT INTO `kgd` (`s0`, `s1`) VALUES (?, ?)", "2026121401", "11 02 07 04 09")
         F_exec("INSERT INTO `kgd` (`s0`, `s1`) VALUES (?, NULL)", "2026121402")
         Using f As New Fm_start
             f.Show()
-            Assert.Equal("01 05 09 12 15", f.Kx5DataSet.k155.FindBys0("2026001").s1)
+            Assert.Equal("01 05 09 10 11", f.Kx5DataSet.kjs.FindBys0("2026001").s1)
             Assert.Equal(2, f.Kx5DataSet.kgd.Count)
             Assert.True(f.Kx5DataSet.kgd.FindBys0("2026121402").Iss1Null)
             ' The tables are handed out in lottery-code order: 广东11选5 is code 2.

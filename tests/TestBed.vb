@@ -1,6 +1,7 @@
 Imports System.Data.Odbc
 Imports System.IO
 Imports System.Net
+Imports dortanix
 
 ''' <summary>
 ''' What the program finds when it starts, made once for all tests: a new dortanix.mdb from the
@@ -33,6 +34,13 @@ Public Module TestBed
         AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() stub.Kill()
         WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & port)
     End Sub
+
+    '=程序的启动窗体(默认实例: Load 只在第一次显示时运行)=
+    Public Function F_start() As Fm_start
+        Dim f As Fm_start = dortanix.My.MyProject.Forms.Fm_start
+        f.Show()
+        Return f
+    End Function
 
     '=把页面放进替身服务器的文件夹=
     Public Sub S_page(ByVal urlPath As String, ByVal text As String)

@@ -9,8 +9,8 @@ Public Class UpdateTests
     <Fact>
     Public Sub Tool_up_AddsOnlyTheNewIssuesAndSavesThem()
         F_exec("INSERT INTO `ksx` (`s0`, `s1`) VALUES (?, ?)", "2026121401", "01 02 03 04 05")
-        Dim start As Fm_start = dortanix.My.MyProject.Forms.Fm_start
-        start.Show()
+        Dim start As Fm_start = F_start()
+        start.KsxTableAdapter.Fill(start.Kx5DataSet.ksx)
         Dim main As Fm_main = dortanix.My.MyProject.Forms.Fm_main
         main.Cmb_lot.Text = "福建11选5"
         S_page("cjw11x5/view/11x5lh-5-fj11x5-11-3-30.html",
