@@ -20,21 +20,30 @@ Public Class Fm_about
     Private Sub Link_email_LinkClicked_1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Link_email.LinkClicked
         ' The target is fixed here, not read from the link's text, so change both together.
         Dim url As String = "mailto:contact@lotterytools.example"
-        System.Diagnostics.Process.Start(url)
+        S_openUrl(url)
     End Sub
 
     Private Sub Link_web_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Link_web.LinkClicked
         Dim url As String = "http://www.lotterytools.example"
-        System.Diagnostics.Process.Start(url)
+        S_openUrl(url)
     End Sub
 
     Private Sub Link_taobao_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Link_taobao.LinkClicked
         Dim url As String = "http://taobao.lotterytools.example"
-        System.Diagnostics.Process.Start(url)
+        S_openUrl(url)
     End Sub
 
     Private Sub Link_paipai_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         Dim url As String = "http://paipai.lotterytools.example/12345678"
-        System.Diagnostics.Process.Start(url)
+        S_openUrl(url)
+    End Sub
+
+    Private Sub S_openUrl(ByVal url As String)
+        ' Mono 6 on Linux no longer hands a URL given to Process.Start to the desktop's opener.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            System.Diagnostics.Process.Start("xdg-open", url)
+        Else
+            System.Diagnostics.Process.Start(url)
+        End If
     End Sub
 End Class
