@@ -28,6 +28,7 @@ Public Class Fm_start
             Timer1.Stop()
             MsgBox("程序的相关文件已损坏或不存在!" & vbCrLf & "请重新安装程序后再试,或与作者联系!", MsgBoxStyle.Critical, "抱歉...")
             Application.Exit()
+            Exit Sub
         End If
         ' All tables are filled before Timer1 starts, so Kx5DataSet is loaded before the timer can
         ' open the main window.
@@ -85,6 +86,7 @@ Public Class Fm_start
         Me.KhbBindingSource.EndEdit()
         Me.KsxBindingSource.EndEdit()
         Me.KgxBindingSource.EndEdit()
+        Me.KlnBindingSource.EndEdit()
         Me.KhebeiBindingSource.EndEdit()
         Me.TableAdapterManager.UpdateAll(Me.Kx5DataSet)
     End Sub

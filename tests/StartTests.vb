@@ -1,3 +1,4 @@
+Imports System.Linq
 Imports dortanix
 
 ''' <summary>The start: Fm_start's Load, its version check and the data it fills and saves.</summary>
@@ -39,6 +40,10 @@ Public Class StartTests
         F_exec("INSERT INTO `kbj` (`s0`, `s1`) VALUES (?, NULL)", "2026001")
         Using f As New Fm_start
             f.Show()
+            ' A row begun through a binding source (the analysis window's grid is bound to one) and
+            ' not yet ended.
+            Dim v As DataRowView = f.KlnBindingSource.AddNew()
+            v("s0") = "2026002" : v("s1") = "02 04 06 08 10"
             f.Kx5DataSet.khebei.AddkhebeiRow("24003", "11 10 09 08 07")
             f.Kx5DataSet.khebei.FindBys0("24001").s1 = "05 04 03 02 01"
             f.Kx5DataSet.khebei.FindBys0("24002").Delete()
@@ -47,5 +52,36 @@ Public Class StartTests
         End Using
         Assert.Equal({"24001=05 04 03 02 01", "24003=11 10 09 08 07"}, F_rows("khebei"))
         Assert.Equal({"2026001=03 04 05 06 07"}, F_rows("kbj"))
+        Assert.Equal({"2026002=02 04 06 08 10"}, F_rows("kln"))
+    End Sub
+
+    <Fact>
+    Public Sub Load_BackupFileMissing_TellsAndLoadsNothing()
+        Dim bak As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "databkup.dll")
+        Dim told As Boolean = False
+        ' The message box is closed as a user would close it.
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each b As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.Text = "抱歉...").ToList()
+                                   told = True : b.Close()
+                               Next
+                           End Sub
+        ' The open forms turn Application.Exit back, so the test run goes on.
+        Dim stay As FormClosingEventHandler = Sub(o, e) e.Cancel = e.CloseReason = CloseReason.ApplicationExitCall
+        IO.File.Move(bak, bak & ".away")
+        Using f As New Fm_start
+            Dim forms As List(Of Form) = Application.OpenForms.Cast(Of Form).Concat({f}).Distinct().ToList()
+            For Each o As Form In forms : AddHandler o.FormClosing, stay : Next
+            Try
+                t.Start()
+                f.Show()
+                Assert.True(told)
+                Assert.False(f.Timer1.Enabled)
+            Finally
+                t.Dispose()
+                For Each o As Form In forms : RemoveHandler o.FormClosing, stay : Next
+                IO.File.Move(bak & ".away", bak)
+            End Try
+        End Using
     End Sub
 End Class
