@@ -142,26 +142,29 @@ Partial Public Class Fm_data
                 ss1 = 0
                 If KFUN.F_numYN(zsj(4), wy_x3) = 1 Then ss1 = 1
                 If ss1 > 0 Then zsj(5) = "×" Else zsj(5) = "√"
-                For wzh = 1 To zsj.Length - 1 Step 2
-                    ' Maps verdict slots 1, 3, 5 to counter indexes 0, 1, 2.
-                    wzh1 = (wzh + 1) / 2 - 1
-                    ' gs1 counts misses in the first two positions only, rs3 across all three;
-                    ' they index gsx (0..2) and gs33 (0..3).
-                    If wzh <= 3 And zsj(wzh) = "×" Then gs1 = gs1 + 1
-                    If zsj(wzh) = "×" Then
-                        rs3 = rs3 + 1
-                        ' A miss closes the current run of hits; Gs_S0 keeps the longest run seen.
-                        ' A run still open after the last row is not counted.
-                        If gs_max(wzh1) < Gs_S0(wzh1) Then Else Gs_S0(wzh1) = gs_max(wzh1)
-                        gs_max(wzh1) = 0
-                        Gs_S(wzh1) = Gs_S(wzh1) + 1
-                    Else
-                        ' A hit closes the current run of misses; Gs_min keeps the longest.
-                        If Gs_S(wzh1) < Gs_min(wzh1) Then Else Gs_min(wzh1) = Gs_S(wzh1)
-                        Gs_S(wzh1) = 0
-                        gs_max(wzh1) = gs_max(wzh1) + 1
-                    End If
-                Next wzh
+                ' A row without a draw has no verdicts and leaves the runs as they are.
+                If Wy2 <> Nothing Then
+                    For wzh = 1 To zsj.Length - 1 Step 2
+                        ' Maps verdict slots 1, 3, 5 to counter indexes 0, 1, 2.
+                        wzh1 = (wzh + 1) / 2 - 1
+                        ' gs1 counts misses in the first two positions only, rs3 across all three;
+                        ' they index gsx (0..2) and gs33 (0..3).
+                        If wzh <= 3 And zsj(wzh) = "×" Then gs1 = gs1 + 1
+                        If zsj(wzh) = "×" Then
+                            rs3 = rs3 + 1
+                            ' A miss closes the current run of hits; Gs_S0 keeps the longest run seen.
+                            ' A run still open after the last row is closed after the loop.
+                            If gs_max(wzh1) < Gs_S0(wzh1) Then Else Gs_S0(wzh1) = gs_max(wzh1)
+                            gs_max(wzh1) = 0
+                            Gs_S(wzh1) = Gs_S(wzh1) + 1
+                        Else
+                            ' A hit closes the current run of misses; Gs_min keeps the longest.
+                            If Gs_S(wzh1) < Gs_min(wzh1) Then Else Gs_min(wzh1) = Gs_S(wzh1)
+                            Gs_S(wzh1) = 0
+                            gs_max(wzh1) = gs_max(wzh1) + 1
+                        End If
+                    Next wzh
+                End If
                 ' When KJHSDAKW is 1 every checked row is shown in full. Otherwise the last rows
                 ' from DW_lx_Q - 2 on show only issue, result and z_zh1.
                 If KJHSDAKW = 1 Then
@@ -215,6 +218,11 @@ Partial Public Class Fm_data
                 Bar.Value = J
             End If
         Next I
+        ' Close the runs still open after the last draw.
+        For wzh1 = 0 To Gs_S.Length - 1
+            If gs_max(wzh1) >= Gs_S0(wzh1) Then Gs_S0(wzh1) = gs_max(wzh1)
+            If Gs_S(wzh1) >= Gs_min(wzh1) Then Gs_min(wzh1) = Gs_S(wzh1)
+        Next
         Bar.Value = 0
         Bar.Visible = False
         ' Highlights the final row, which is the pending issue when it was added.

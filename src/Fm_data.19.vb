@@ -131,18 +131,21 @@ Partial Public Class Fm_data
                 If Qp > 0 Then Ck(9) = "×" Else Ck(9) = "√"
                 ' kk maps check columns 1,3,5,7,9 to 0..4. sc and lh_kua track the current miss
                 ' and hit runs. hc_kua and maxbb keep the longest run, updated when the opposite
-                ' result ends it.
-                For ii = 1 To Ck.Length - 1 Step 2
-                    Dim kk As Integer
-                    kk = (ii + 1) / 2 - 1
-                    If Ck(ii) = "×" Then
-                        If lh_kua(kk) >= maxbb(kk) Then maxbb(kk) = lh_kua(kk)
-                        lh_kua(kk) = 0 : sc(kk) = sc(kk) + 1
-                    Else
-                        If sc(kk) >= hc_kua(kk) Then hc_kua(kk) = sc(kk)
-                        sc(kk) = 0 : lh_kua(kk) = lh_kua(kk) + 1
-                    End If
-                Next
+                ' result ends it and, for the run still going at the last draw, after the loop.
+                ' A row without a draw has no checks and leaves the runs as they are.
+                If MH <> Nothing Then
+                    For ii = 1 To Ck.Length - 1 Step 2
+                        Dim kk As Integer
+                        kk = (ii + 1) / 2 - 1
+                        If Ck(ii) = "×" Then
+                            If lh_kua(kk) >= maxbb(kk) Then maxbb(kk) = lh_kua(kk)
+                            lh_kua(kk) = 0 : sc(kk) = sc(kk) + 1
+                        Else
+                            If sc(kk) >= hc_kua(kk) Then hc_kua(kk) = sc(kk)
+                            sc(kk) = 0 : lh_kua(kk) = lh_kua(kk) + 1
+                        End If
+                    Next
+                End If
                 ' Only rows with a result count toward n_ok. The row at data_No shows the
                 ' prediction with "?" because there is no draw to check yet.
                 If Dgw_d.Rows(i).Cells(1).Value.ToString <> Nothing Then
@@ -166,11 +169,16 @@ Partial Public Class Fm_data
                 j += 1 : Bar.Value = j
             End If
         Next
+        ' Close the runs still open after the last draw.
+        For ii = 0 To sc.Length - 1
+            If lh_kua(ii) >= maxbb(ii) Then maxbb(ii) = lh_kua(ii)
+            If sc(ii) >= hc_kua(ii) Then hc_kua(ii) = sc(ii)
+        Next
         Bar.Value = 0 : Bar.Visible = False
-        ' The last data row is the pending prediction, so it is coloured separately and left out
-        ' of the hit counting below.
+        ' The last data row is coloured separately. A pending prediction there has "?" checks,
+        ' which the hit counting below passes over.
         Dgw_v.Rows(Dgw_v.RowCount - 1).DefaultCellStyle.BackColor = Color.PaleGreen
-        For i = 0 To Dgw_v.RowCount - 2
+        For i = 0 To Dgw_v.RowCount - 1
             For ii = 3 To Dgw_v.ColumnCount - 1 Step 2
                 If Dgw_v.Rows(i).Cells(ii).Value = "×" Then
                     Dgw_v.Rows(i).Cells(ii).Style.ForeColor = Color.Black

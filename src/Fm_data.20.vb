@@ -234,22 +234,26 @@ Partial Public Class Fm_data
                 End If
 
                 '------验证
-                For w = 1 To ww.Length - 1 Step 2
-                    t = (w + 1) / 2 - 1
-                    If ww(w) = "×" Then
-                        If lr(t) >= hr(t) Then
-                            hr(t) = lr(t)
+                ' A row without a draw has no checks and leaves the runs as they are; the runs
+                ' still going at the last draw are closed after the loop.
+                If Z <> Nothing Then
+                    For w = 1 To ww.Length - 1 Step 2
+                        t = (w + 1) / 2 - 1
+                        If ww(w) = "×" Then
+                            If lr(t) >= hr(t) Then
+                                hr(t) = lr(t)
+                            End If
+                            lr(t) = 0
+                            ct(t) = ct(t) + 1
+                        Else
+                            If ct(t) >= Rt(t) Then
+                                Rt(t) = ct(t)
+                            End If
+                            ct(t) = 0
+                            lr(t) = lr(t) + 1
                         End If
-                        lr(t) = 0
-                        ct(t) = ct(t) + 1
-                    Else
-                        If ct(t) >= Rt(t) Then
-                            Rt(t) = ct(t)
-                        End If
-                        ct(t) = 0
-                        lr(t) = lr(t) + 1
-                    End If
-                Next
+                    Next
+                End If
 
 
                 ' With KJHSDAKW = 1, every filled row is shown and counted in oo, and the pending
@@ -301,6 +305,11 @@ Partial Public Class Fm_data
                 Bar.Value = px1
             End If
         Next r
+        ' Close the runs still open after the last draw.
+        For t = 0 To ct.Length - 1
+            If lr(t) >= hr(t) Then hr(t) = lr(t)
+            If ct(t) >= Rt(t) Then Rt(t) = ct(t)
+        Next
 
         Bar.Value = 0
         Bar.Visible = False

@@ -238,8 +238,8 @@ Partial Public Class Fm_data
                         Next
                     Next
                     ' The index is the number of hot numbers drawn; ma_hot has slots for 0 to 5
-                    ' matches.
-                    ma_hot(mi_5) = ma_hot(mi_5) + 1
+                    ' matches. Only rows shown with their checks are counted, as in mi_C13.
+                    If KJHSDAKW = 1 Or mi_a < mi_Co - 2 Then ma_hot(mi_5) = ma_hot(mi_5) + 1
                     ma_1(7) = mi_5.ToString
                 End If
 
@@ -253,30 +253,34 @@ Partial Public Class Fm_data
                         Next
                     Next
                     ' ma_h has slots 0 to 2 only, so the banker string may match at most two drawn
-                    ' numbers.
-                    ma_h(mi_h) = ma_h(mi_h) + 1
+                    ' numbers. Only rows shown with their checks are counted, as in mi_C13.
+                    If KJHSDAKW = 1 Or mi_a < mi_Co - 2 Then ma_h(mi_h) = ma_h(mi_h) + 1
                     ma_1(9) = mi_h.ToString
                 End If
 
                 '=== 编码判定区
-                For mi_0 = 1 To ma_1.Length - 1 Step 2
-                    mi_3 = (mi_0 + 1) / 2 - 1
-                    If ma_1(mi_0) = "×" Or ma_1(mi_0) = "0" Then
-                        If ma_c(mi_3) >= ma_Cn(mi_3) Then
-                            '== 最大连对
-                            ma_Cn(mi_3) = ma_c(mi_3)
+                ' A row without a draw has no checks and leaves the runs as they are; the runs
+                ' still going at the last draw are closed after the loop.
+                If ms_1 <> Nothing Then
+                    For mi_0 = 1 To ma_1.Length - 1 Step 2
+                        mi_3 = (mi_0 + 1) / 2 - 1
+                        If ma_1(mi_0) = "×" Or ma_1(mi_0) = "0" Then
+                            If ma_c(mi_3) >= ma_Cn(mi_3) Then
+                                '== 最大连对
+                                ma_Cn(mi_3) = ma_c(mi_3)
+                            End If
+                            ma_c(mi_3) = 0
+                            ma_ci(mi_3) = ma_ci(mi_3) + 1
+                        Else
+                            If ma_ci(mi_3) >= ma_Jl(mi_3) Then
+                                '== 最大连错
+                                ma_Jl(mi_3) = ma_ci(mi_3)
+                            End If
+                            ma_ci(mi_3) = 0
+                            ma_c(mi_3) = ma_c(mi_3) + 1
                         End If
-                        ma_c(mi_3) = 0
-                        ma_ci(mi_3) = ma_ci(mi_3) + 1
-                    Else
-                        If ma_ci(mi_3) >= ma_Jl(mi_3) Then
-                            '== 最大连错
-                            ma_Jl(mi_3) = ma_ci(mi_3)
-                        End If
-                        ma_ci(mi_3) = 0
-                        ma_c(mi_3) = ma_c(mi_3) + 1
-                    End If
-                Next
+                    Next
+                End If
 
                 ' With KJHSDAKW = 1, every scored row is shown and the pending row gets "?"
                 ' checks. Otherwise the last three rows show only the issue, the result and ms_7.
@@ -322,6 +326,11 @@ Partial Public Class Fm_data
                 bar.Value = mi_Ch1
             End If
         Next
+        ' Close the runs still open after the last draw.
+        For mi_0 = 0 To ma_c.Length - 1
+            If ma_c(mi_0) >= ma_Cn(mi_0) Then ma_Cn(mi_0) = ma_c(mi_0)
+            If ma_ci(mi_0) >= ma_Jl(mi_0) Then ma_Jl(mi_0) = ma_ci(mi_0)
+        Next
         bar.Value = 0
         bar.Visible = False
 
@@ -330,14 +339,15 @@ Partial Public Class Fm_data
         For mi_a = 0 To dgw_v.RowCount - 1 '行
             For mi_0 = 3 To dgw_v.ColumnCount - 1 Step 2 '列
                 ' A check counts as a miss when it is "×", "0" or a count above 3. Any other value
-                ' except "?" adds to that slot's hit total, with column 3 mapping to slot 0.
+                ' except "?" and an empty, hidden check adds to that slot's hit total, with column 3
+                ' mapping to slot 0.
                 If dgw_v.Rows(mi_a).Cells(mi_0).Value = "×" _
                     Or dgw_v.Rows(mi_a).Cells(mi_0).Value = "0" _
                     Or Val(dgw_v.Rows(mi_a).Cells(mi_0).Value) > 3 Then
                     dgw_v.Rows(mi_a).Cells(mi_0).Style.ForeColor = Color.Black
                     dgw_v.Rows(mi_a).Cells(mi_0).Style.BackColor = Color.LightGray
                 Else
-                    If dgw_v.Rows(mi_a).Cells(mi_0).Value <> "?" Then
+                    If dgw_v.Rows(mi_a).Cells(mi_0).Value <> "?" And dgw_v.Rows(mi_a).Cells(mi_0).Value <> "" Then
                         ma_yz((mi_0 - 1) / 2 - 1) = ma_yz((mi_0 - 1) / 2 - 1) + 1
                     End If
                 End If

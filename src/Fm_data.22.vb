@@ -234,21 +234,23 @@ Partial Public Class Fm_data
                 End If
 
 
-                ' The longest-streak maxima are updated only when a streak is broken, so a run
-                ' that is still going at the last scored row does not count toward Jiemax or
-                ' Jinmax.
-                For J = 0 To Scode.Length - 1 ''计算分布情况
-                    If Scode(J) = "×" Then
-                        JL = JL + 1
-                        If Jin(J) >= Jinmax(J) Then Jinmax(J) = Jin(J)
-                        Jin(J) = 0
-                        Jie(J) = Jie(J) + 1
-                    Else
-                        If Jie(J) >= Jiemax(J) Then Jiemax(J) = Jie(J)
-                        Jie(J) = 0
-                        Jin(J) = Jin(J) + 1
-                    End If
-                Next
+                ' The longest-streak maxima are updated when a streak is broken and, for the run
+                ' still going at the last draw, after the loop. A row without a draw has no
+                ' checks and leaves the runs as they are.
+                If W_dd <> Nothing Then
+                    For J = 0 To Scode.Length - 1 ''计算分布情况
+                        If Scode(J) = "×" Then
+                            JL = JL + 1
+                            If Jin(J) >= Jinmax(J) Then Jinmax(J) = Jin(J)
+                            Jin(J) = 0
+                            Jie(J) = Jie(J) + 1
+                        Else
+                            If Jie(J) >= Jiemax(J) Then Jiemax(J) = Jie(J)
+                            Jie(J) = 0
+                            Jin(J) = Jin(J) + 1
+                        End If
+                    Next
+                End If
                 If Dgw_d.Rows(I).Cells(1).Value.ToString <> Nothing Then
                     ZJF += 1
                     Dgw_v.Rows.Add(W_code, W_dd)
@@ -275,19 +277,24 @@ Partial Public Class Fm_data
                 Bar.Value = n_s
             End If
         Next
+        ' Close the runs still open after the last draw.
+        For J = 0 To Jie.Length - 1
+            If Jie(J) >= Jiemax(J) Then Jiemax(J) = Jie(J)
+            If Jin(J) >= Jinmax(J) Then Jinmax(J) = Jin(J)
+        Next
         Bar.Value = 0
         Bar.Visible = False
         For I = 0 To Dgw_v.RowCount - 1
             If Dgw_v.Rows(I).Cells(Dgw_v.ColumnCount - 1).Value = "0" Then Dgw_v.Rows(I).Cells(Dgw_v.ColumnCount - 1).Style.ForeColor = Color.Red
         Next
         Dgw_v.Rows(Dgw_v.RowCount - 1).DefaultCellStyle.BackColor = Color.PaleGreen
-        ' The last row is left out of the gray marking and of the Wcs correct counts.
-        For I = 0 To Dgw_v.RowCount - 2  '把总错项的行颜色都为灰色
+        ' The pending row's "?" checks are left out of the Wcs correct counts.
+        For I = 0 To Dgw_v.RowCount - 1  '把总错项的行颜色都为灰色
             For J = 2 To Dgw_v.ColumnCount - 2
                 If Dgw_v.Rows(I).Cells(J).Value = "×" Then
                     Dgw_v.Rows(I).Cells(J).Style.ForeColor = Color.Black
                     Dgw_v.Rows(I).Cells(J).Style.BackColor = Color.LightGray
-                Else
+                ElseIf Dgw_v.Rows(I).Cells(J).Value <> "?" Then
                     Wcs(J - 2) = Wcs(J - 2) + 1
                 End If
             Next

@@ -16,7 +16,7 @@ Partial Public Class Fm_data
         Dim NMY As Integer = 0
         Dim NZS As Integer = 0
         ' NMY becomes the index of the row right after the last drawn result. If that result is on
-        ' the final grid row, NMY stays 0 and the main loop only visits row 0.
+        ' the final grid row, NMY is that drawn row, the last one the main loop visits.
         For I = Dgw_d.RowCount - 1 To 0 Step -1
             If Dgw_d.Rows(I).Cells(1).Value.ToString <> Nothing Then
                 If I + 1 <= Dgw_d.RowCount - 1 Then
@@ -116,15 +116,15 @@ Partial Public Class Fm_data
             ' to 120 pass. The empty row at NMY also passes, since NYZ stays at sum.
             If NYZ > sum - up_d Then
                 NL = NL + 1
-                ' The row at NMY has no result yet, so it is shown but left out of the tallies and
-                ' gets "?" counts.
-                If I <> NMY Then
+                ' A row with no result yet is shown but left out of the tallies and gets "?"
+                ' counts; the unclassified rows 0 to 6 are left out too.
+                If j_hm <> Nothing And I >= 7 Then
                     cw(TC(0)) = cw(TC(0)) + 1
                     wh(TC(1)) = wh(TC(1)) + 1
                     hh(TC(2)) = hh(TC(2)) + 1
                 End If
                 If I >= 7 Then
-                    NK = NK + 1
+                    If j_hm <> Nothing Then NK = NK + 1
                     ' Dgw_v was emptied at the start and gets one row per shown draw, so the new
                     ' row is at NL - 1.
                     Dgw_v.Rows.Add(l_hm, j_hm)
@@ -132,7 +132,7 @@ Partial Public Class Fm_data
                     For L = 2 To 2 * 4 - 2 Step 2
                         Dgw_v.Rows(NL - 1).Cells(L).Value = CNS(L / 2 - 1)
                     Next
-                    If I <> NMY Then
+                    If j_hm <> Nothing Then
                         ' L = 3, 5, 7 maps to TC(0), TC(1), TC(2).
                         For L = 3 To 2 * 4 - 1 Step 2
                             Dgw_v.Rows(NL - 1).Cells(L).Value = TC((L + 1) / 2 - 2)
@@ -165,22 +165,22 @@ Partial Public Class Fm_data
         Dgw_v.Rows.Add()
         Dgw_v.Rows.Add("总体", "统计期数")
         For L = 3 To Dgw_v.ColumnCount - 1 Step 2
-            ' NK includes the pending row at NMY, so one is subtracted.
-            Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(L).Value = NK - 1
+            ' NK counts the tallied rows: classified, shown and drawn.
+            Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(L).Value = NK
         Next
         Dim S_cw(5), S_wh(5), S_hh(5) As String
-        ' NL counts every shown row, including the pending one, and is the denominator of the
-        ' percentages. The guard avoids dividing by zero.
-        If NL = 0 Then NL = 1
+        ' NK, the tallied rows, is the denominator of the percentages. The guard avoids dividing by
+        ' zero.
+        If NK = 0 Then NK = 1
         For I = 0 To cw.Length - 1
-            ' E.g. cw(2) = 12 with NL = 50 gives "2】  12   24%".
-            S_cw(I) = I.ToString & "】" & cw(I).ToString.PadLeft(4) & Format(cw(I) / NL * 100, "0").PadLeft(5) & "%"
+            ' E.g. cw(2) = 12 with NK = 50 gives "2】  12   24%".
+            S_cw(I) = I.ToString & "】" & cw(I).ToString.PadLeft(4) & Format(cw(I) / NK * 100, "0").PadLeft(5) & "%"
         Next
         For I = 0 To wh.Length - 1
-            S_wh(I) = I.ToString & "】" & wh(I).ToString.PadLeft(4) & Format(wh(I) / NL * 100, "0").PadLeft(5) & "%"
+            S_wh(I) = I.ToString & "】" & wh(I).ToString.PadLeft(4) & Format(wh(I) / NK * 100, "0").PadLeft(5) & "%"
         Next
         For I = 0 To hh.Length - 1
-            S_hh(I) = I.ToString & "】" & hh(I).ToString.PadLeft(4) & Format(hh(I) / NL * 100, "0").PadLeft(5) & "%"
+            S_hh(I) = I.ToString & "】" & hh(I).ToString.PadLeft(4) & Format(hh(I) / NK * 100, "0").PadLeft(5) & "%"
         Next
         NZS = 0
         Dgw_v.Rows.Add("", "开出统计")

@@ -205,4 +205,71 @@ Public Class DataWindowTests
         Next
         Assert.Equal("", String.Join(vbLf, bad))
     End Sub
+
+    ' A prediction view's summary: 正确期数 counts the right checks of the checked draws, 最大连错 and
+    ' 最大连对 the longest runs of wrong ("×", "0") and right checks, the run at the last draw
+    ' included. Unregistered, some views hide the checks of their last draws behind "[注册]": their
+    ' runs can be longer than the ones shown.
+    <Theory>
+    <InlineData("华东15选5", "第1-5项", 3, 11, 2)>
+    <InlineData("广西11选5", "第1-5项", 3, 11, 2)>
+    <InlineData("华东15选5", "第6-10项", 3, 11, 2)>
+    <InlineData("广西11选5", "第6-10项", 3, 11, 2)>
+    <InlineData("华东15选5", "第11-15项", 3, 11, 2)>
+    <InlineData("广西11选5", "第11-15项", 3, 11, 2)>
+    <InlineData("华东15选5", "任选预测项总容错", 2, 16, 1)>
+    <InlineData("广西11选5", "任选预测项总容错", 2, 16, 1)>
+    <InlineData("广西11选5", "直选预测项容错", 3, 7, 2)>
+    Public Sub PredictionSummariesCountEveryCheckedDraw(ByVal lot As String, ByVal view As String, ByVal c1 As Integer, ByVal c2 As Integer, ByVal stp As Integer)
+        Dim v As DataGridView = F_view(F_open(lot), view)
+        Dim rows As List(Of Integer) = Enumerable.Range(0, v.RowCount).Where(Function(r) F_cell(v, r, 0).StartsWith("2025")).ToList()
+        Dim label As Func(Of String, Integer) = Function(t) Enumerable.Range(0, v.RowCount).First(Function(r) F_cell(v, r, 1) = t)
+        Dim hidden As Boolean = rows.Any(Function(r) F_cell(v, r, 2) = "[注册]")
+        For c As Integer = c1 To c2 Step stp
+            Dim checks As List(Of String) = rows.Select(Function(r) F_cell(v, r, c)).Where(Function(s) s <> "?" AndAlso s <> "").ToList()
+            Dim longest(1) As Integer, run As Integer = 0, last As Integer = -1
+            For Each s As String In checks
+                Dim k As Integer = If(s = "×" OrElse s = "0", 0, 1)
+                run = If(k = last, run + 1, 1) : last = k
+                longest(k) = Math.Max(longest(k), run)
+            Next
+            Dim hits As Integer = checks.Where(Function(s) s <> "×" AndAlso s <> "0" AndAlso Val(s) <= 3).Count
+            Assert.Equal(view & c & ":" & hits, view & c & ":" & F_cell(v, label("正确期数"), c))
+            Dim shown As Integer() = {CInt(F_cell(v, label("最大连错"), c)), CInt(F_cell(v, label("最大连对"), c))}
+            If hidden Then
+                Assert.True(shown(0) >= longest(0) AndAlso shown(1) >= longest(1), view & c & ": " & String.Join(",", shown) & " < " & String.Join(",", longest))
+            Else
+                Assert.Equal(view & c & ":" & String.Join(",", longest), view & c & ":" & String.Join(",", shown))
+            End If
+        Next
+    End Sub
+
+    ' 冷温热号 sorts each draw's numbers into the cold, warm and hot groups of the 7 draws before it;
+    ' the first 7 draws show "-". Over all draws, the summary counts per group the classified draws
+    ' with 0 to 5 of their numbers in it, a drawn last issue included, and their share.
+    <Theory>
+    <InlineData("华东15选5")>
+    <InlineData("广西11选5")>
+    Public Sub ColdWarmHotCountsEveryClassifiedDraw(ByVal lot As String)
+        Dim f As Fm_data = F_open(lot)
+        Dim v As DataGridView = F_view(f, "冷温热号")
+        f.Cmb_d_q.Text = "全部"
+        Try
+            Dim rows As List(Of Integer) = Enumerable.Range(0, v.RowCount).Where(Function(r) F_cell(v, r, 0).StartsWith("2025")).ToList()
+            Assert.Equal(120, rows.Where(Function(r) F_cell(v, r, 1) <> "").Count)
+            Dim counted As List(Of Integer) = rows.Where(Function(r) F_cell(v, r, 3) Like "#").ToList()
+            Assert.Equal(113, counted.Count)
+            Dim total As Integer = Enumerable.Range(0, v.RowCount).First(Function(r) F_cell(v, r, 1) = "统计期数")
+            Dim first As Integer = Enumerable.Range(0, v.RowCount).First(Function(r) F_cell(v, r, 1) = "开出统计") + 1
+            For g As Integer = 0 To 2
+                Assert.Equal("113", F_cell(v, total, 3 + 2 * g))
+                For k As Integer = 0 To 5
+                    Dim n As Integer = counted.Where(Function(r) F_cell(v, r, 3 + 2 * g) = k.ToString).Count
+                    Assert.Equal(k & "】" & n.ToString.PadLeft(4) & Format(n / 113 * 100, "0").PadLeft(5) & "%", F_cell(v, first + k, 2 + 2 * g))
+                Next
+            Next
+        Finally
+            f.Cmb_d_q.Text = "-----"
+        End Try
+    End Sub
 End Class
