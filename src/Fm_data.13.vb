@@ -292,10 +292,10 @@ Partial Public Class Fm_data
         For a = 0 To Dgw_d.RowCount - 1
             k1 = 0
             bh += 1
-            ' The previous draw for 同位波动 and 综合复杂 comes from the row above, whether or not it
-            ' holds a draw; the first row uses the fixed 01 02 03 04 05.
+            ' The previous draw for 同位波动 and 综合复杂 comes from the nearest row above that holds a
+            ' draw; the first row uses the fixed 01 02 03 04 05.
             If a > 0 Then
-                bjm = Dgw_d.Rows(a - 1).Cells(1).Value.ToString
+                If Dgw_d.Rows(a - 1).Cells(1).Value.ToString <> Nothing Then bjm = Dgw_d.Rows(a - 1).Cells(1).Value.ToString
             End If
 
             If Not Dgw_d.Rows(a).Cells(1).Value.ToString = Nothing Then

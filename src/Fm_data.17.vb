@@ -172,8 +172,8 @@ Partial Public Class Fm_data
         Dgw_v.Columns(3).HeaderText = "近【" & ii & "】期内" & vbCrLf & "本期" & sT2 & "重现期期号"
 
         ' For example, hit 12 of ii 50 gives "  24%", rounded to a whole number and padded to four
-        ' characters.
-        sNO = Format(hit / ii * 100, "0").PadLeft(4) & "%"
+        ' characters. With no rows counted it shows "   0%".
+        sNO = Format(hit / Math.Max(ii, 1) * 100, "0").PadLeft(4) & "%"
         Dgw_v.Rows.Add("开奖期")
         Dgw_v.Rows.Add("数据:", "统计期数: " & ii, "重出比率", "          功能说明")
         Dgw_v.Rows.Add("", "", sNO, "   检验当期的" & sT2 & ",在选定的开奖历史范围内是否整体重现。")

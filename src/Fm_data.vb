@@ -91,7 +91,9 @@ Partial Public Class Fm_data
             End If
         Next
 
-        If s > 0 Then
+        ' The marking row is the third (开奖走势) or fourth row from the bottom, so a grid with fewer
+        ' rows has none.
+        If s > 0 And Not Dgw_v.RowCount < If(K = "开奖走势", 3, 4) Then
             ' c1 is the first column whose cell in the row under the marking row is Gainsboro, and
             ' markable cells start there. If no such cell exists, c1 stays 0 and every column is
             ' scanned.
@@ -110,7 +112,7 @@ Partial Public Class Fm_data
 
             Next
         End If
-        If Not Dgw_v.RowCount < 2 Then
+        If Not Dgw_v.RowCount < If(K = "开奖走势", 3, 4) Then
             If s > 0 Then
                 ' The basic trend view keeps its marking row third from the bottom; every other
                 ' view keeps it fourth. This matches the rows tested above.

@@ -791,8 +791,8 @@ Public Class KFUN
     '==完全相同记录删除==
     Sub S_Delrepeat_dgw(ByVal s As DataGridView)
         ' Rows count as duplicates when every cell from column 1 on matches, with empty cells
-        ' keyed as "*". Column 0 is skipped because it holds the row number, which is rewritten at
-        ' the end. With only one column nothing is removed.
+        ' keyed as "*" and a tab after each cell. Column 0 is skipped because it holds the row
+        ' number, which is rewritten at the end. With only one column nothing is removed.
         If s.Rows.Count < 2 Then Return
         Dim i, j, n, m, b, d As Integer
         Dim st1, st2 As String
@@ -803,9 +803,9 @@ Public Class KFUN
             If s.ColumnCount > 1 Then
                 For n = 1 To s.ColumnCount - 1
                     If s.Rows(i).Cells(n).Value = Nothing Then
-                        st1 &= "*"
+                        st1 &= "*" & vbTab
                     Else
-                        st1 &= s.Rows(i).Cells(n).Value
+                        st1 &= s.Rows(i).Cells(n).Value & vbTab
                     End If
                 Next
             End If
@@ -814,9 +814,9 @@ Public Class KFUN
                 If s.ColumnCount > 1 Then
                     For m = 1 To s.ColumnCount - 1
                         If s.Rows(j).Cells(m).Value = Nothing Then
-                            st2 &= "*"
+                            st2 &= "*" & vbTab
                         Else
-                            st2 &= s.Rows(j).Cells(m).Value
+                            st2 &= s.Rows(j).Cells(m).Value & vbTab
                         End If
                     Next
                     If j <> i And st1 = st2 Then
