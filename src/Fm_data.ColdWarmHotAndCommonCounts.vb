@@ -250,8 +250,8 @@ Partial Public Class Fm_data
         LM = ""
         S_hm = ""
         Dim J_hm As String = "01 02 03 04 05"
-        Dim cw(5), wh(5), hh(5), dx(5), zs(5) As Integer
-        Dim cw_j(5), wh_j(5), hh_j(5), dx_j(5), zs_j(5) As Integer
+        Dim ji(5), zhi(5), da(5), chuan(5), yu(5) As Integer
+        Dim ji_j(5), zhi_j(5), da_j(5), chuan_j(5), yu_j(5) As Integer
         Dim js(5), jo(5), hz(5), sx(5), ys(5) As Integer
         '数据准备结束
         Dgw_v.Columns(0).Width = 65
@@ -332,25 +332,25 @@ Partial Public Class Fm_data
                 Next
                 TC(3) = F_TSameX5(J_hm, S_hm)
                 '历遗漏值记录
-                If cw(TC(0)) >= cw_j(TC(0)) Then cw_j(TC(0)) = cw(TC(0))
-                If wh(TC(1)) >= wh_j(TC(1)) Then wh_j(TC(1)) = wh(TC(1))
-                If hh(TC(2)) >= hh_j(TC(2)) Then hh_j(TC(2)) = hh(TC(2))
-                If dx(TC(3)) >= dx_j(TC(3)) Then dx_j(TC(3)) = dx(TC(3))
-                If zs(TC(4)) >= zs_j(TC(4)) Then zs_j(TC(4)) = zs(TC(4))
+                If ji(TC(0)) >= ji_j(TC(0)) Then ji_j(TC(0)) = ji(TC(0))
+                If zhi(TC(1)) >= zhi_j(TC(1)) Then zhi_j(TC(1)) = zhi(TC(1))
+                If da(TC(2)) >= da_j(TC(2)) Then da_j(TC(2)) = da(TC(2))
+                If chuan(TC(3)) >= chuan_j(TC(3)) Then chuan_j(TC(3)) = chuan(TC(3))
+                If yu(TC(4)) >= yu_j(TC(4)) Then yu_j(TC(4)) = yu(TC(4))
 
                 ' Each hit slot is set to the KM marker so the loop below resets it to 0 and adds
                 ' one to every other slot. Any slot already equal to KM is also treated as hit.
-                cw(TC(0)) = KM
-                wh(TC(1)) = KM
-                hh(TC(2)) = KM
-                dx(TC(3)) = KM
-                zs(TC(4)) = KM
+                ji(TC(0)) = KM
+                zhi(TC(1)) = KM
+                da(TC(2)) = KM
+                chuan(TC(3)) = KM
+                yu(TC(4)) = KM
                 For J = 0 To 5
-                    If cw(J) <> KM Then cw(J) = cw(J) + 1 Else cw(J) = 0
-                    If wh(J) <> KM Then wh(J) = wh(J) + 1 Else wh(J) = 0
-                    If hh(J) <> KM Then hh(J) = hh(J) + 1 Else hh(J) = 0
-                    If dx(J) <> KM Then dx(J) = dx(J) + 1 Else dx(J) = 0
-                    If zs(J) <> KM Then zs(J) = zs(J) + 1 Else zs(J) = 0
+                    If ji(J) <> KM Then ji(J) = ji(J) + 1 Else ji(J) = 0
+                    If zhi(J) <> KM Then zhi(J) = zhi(J) + 1 Else zhi(J) = 0
+                    If da(J) <> KM Then da(J) = da(J) + 1 Else da(J) = 0
+                    If chuan(J) <> KM Then chuan(J) = chuan(J) + 1 Else chuan(J) = 0
+                    If yu(J) <> KM Then yu(J) = yu(J) + 1 Else yu(J) = 0
                 Next
                 ' Gaps and records run over every drawn row, but only the last up_d drawn rows are
                 ' shown and counted in js to ys. E.g. mnz = 120 and up_d = 50 shows draws 71 to
@@ -359,7 +359,7 @@ Partial Public Class Fm_data
                     ndz = ndz + 1
                     Dgw_v.Rows.Add(LM, S_hm)    '加行
                     For J = 0 To 5
-                        If cw(J) = 0 Then
+                        If ji(J) = 0 Then
                             js(J) += 1
                             ' ndz counts shown rows in a grid that was emptied, so the new row is
                             ' at ndz - 1.
@@ -367,54 +367,54 @@ Partial Public Class Fm_data
                             CType(Dgw_v.Rows(ndz - 1).Cells(J + 2), DataGridViewTextBoxCell).Style.ForeColor = Color.SeaGreen
                         Else
                             ' Gaps above 358 are shown as "○" instead of a number.
-                            If cw(J) > 358 Then
+                            If ji(J) > 358 Then
                                 CType(Dgw_v.Rows(ndz - 1).Cells(J + 2), DataGridViewTextBoxCell).Value = "○"
                             Else
-                                CType(Dgw_v.Rows(ndz - 1).Cells(J + 2), DataGridViewTextBoxCell).Value = cw(J)
+                                CType(Dgw_v.Rows(ndz - 1).Cells(J + 2), DataGridViewTextBoxCell).Value = ji(J)
                             End If
                         End If
-                        If wh(J) = 0 Then
+                        If zhi(J) = 0 Then
                             jo(J) += 1
                             CType(Dgw_v.Rows(ndz - 1).Cells(J + 8), DataGridViewTextBoxCell).Value = "●"
                             CType(Dgw_v.Rows(ndz - 1).Cells(J + 8), DataGridViewTextBoxCell).Style.ForeColor = Color.Blue
                         Else
-                            If wh(J) > 358 Then
+                            If zhi(J) > 358 Then
                                 CType(Dgw_v.Rows(ndz - 1).Cells(J + 8), DataGridViewTextBoxCell).Value = "○"
                             Else
-                                CType(Dgw_v.Rows(ndz - 1).Cells(J + 8), DataGridViewTextBoxCell).Value = wh(J)
+                                CType(Dgw_v.Rows(ndz - 1).Cells(J + 8), DataGridViewTextBoxCell).Value = zhi(J)
                             End If
                         End If
-                        If hh(J) = 0 Then
+                        If da(J) = 0 Then
                             hz(J) += 1
                             CType(Dgw_v.Rows(ndz - 1).Cells(J + 14), DataGridViewTextBoxCell).Value = "●"
                             CType(Dgw_v.Rows(ndz - 1).Cells(J + 14), DataGridViewTextBoxCell).Style.ForeColor = Color.Red
                         Else
-                            If hh(J) > 358 Then
+                            If da(J) > 358 Then
                                 CType(Dgw_v.Rows(ndz - 1).Cells(J + 14), DataGridViewTextBoxCell).Value = "○"
                             Else
-                                CType(Dgw_v.Rows(ndz - 1).Cells(J + 14), DataGridViewTextBoxCell).Value = hh(J)
+                                CType(Dgw_v.Rows(ndz - 1).Cells(J + 14), DataGridViewTextBoxCell).Value = da(J)
                             End If
                         End If
-                        If dx(J) = 0 Then
+                        If chuan(J) = 0 Then
                             sx(J) += 1
                             CType(Dgw_v.Rows(ndz - 1).Cells(J + 20), DataGridViewTextBoxCell).Value = "●"
                             CType(Dgw_v.Rows(ndz - 1).Cells(J + 20), DataGridViewTextBoxCell).Style.ForeColor = Color.Black
                         Else
-                            If dx(J) > 358 Then
+                            If chuan(J) > 358 Then
                                 CType(Dgw_v.Rows(ndz - 1).Cells(J + 20), DataGridViewTextBoxCell).Value = "○"
                             Else
-                                CType(Dgw_v.Rows(ndz - 1).Cells(J + 20), DataGridViewTextBoxCell).Value = dx(J)
+                                CType(Dgw_v.Rows(ndz - 1).Cells(J + 20), DataGridViewTextBoxCell).Value = chuan(J)
                             End If
                         End If
-                        If zs(J) = 0 Then
+                        If yu(J) = 0 Then
                             ys(J) += 1
                             CType(Dgw_v.Rows(ndz - 1).Cells(J + 26), DataGridViewTextBoxCell).Value = "●"
                             CType(Dgw_v.Rows(ndz - 1).Cells(J + 26), DataGridViewTextBoxCell).Style.ForeColor = Color.BlueViolet
                         Else
-                            If zs(J) > 358 Then
+                            If yu(J) > 358 Then
                                 CType(Dgw_v.Rows(ndz - 1).Cells(J + 26), DataGridViewTextBoxCell).Value = "○"
                             Else
-                                CType(Dgw_v.Rows(ndz - 1).Cells(J + 26), DataGridViewTextBoxCell).Value = zs(J)
+                                CType(Dgw_v.Rows(ndz - 1).Cells(J + 26), DataGridViewTextBoxCell).Value = yu(J)
                             End If
                         End If
                     Next
@@ -425,11 +425,11 @@ Partial Public Class Fm_data
         Next
         For I = 0 To 5
             ' Assigning Nothing to an Integer stores 0, so records above 358 show as 0.
-            If cw_j(I) > 358 Then cw_j(I) = Nothing
-            If wh_j(I) > 358 Then wh_j(I) = Nothing
-            If hh_j(I) > 358 Then hh_j(I) = Nothing
-            If dx_j(I) > 358 Then dx_j(I) = Nothing
-            If zs_j(I) > 358 Then zs_j(I) = Nothing
+            If ji_j(I) > 358 Then ji_j(I) = Nothing
+            If zhi_j(I) > 358 Then zhi_j(I) = Nothing
+            If da_j(I) > 358 Then da_j(I) = Nothing
+            If chuan_j(I) > 358 Then chuan_j(I) = Nothing
+            If yu_j(I) > 358 Then yu_j(I) = Nothing
         Next
         Bar.Value = 0
         Bar.Visible = False
@@ -464,11 +464,11 @@ Partial Public Class Fm_data
         '历史遗漏
         Dgw_v.Rows.Add("", "历史最大遗漏")
         For L = 0 To 5
-            Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(L + 2).Value = cw_j(L)
-            Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(L + 8).Value = wh_j(L)
-            Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(L + 14).Value = hh_j(L)
-            Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(L + 20).Value = dx_j(L)
-            Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(L + 26).Value = zs_j(L)
+            Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(L + 2).Value = ji_j(L)
+            Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(L + 8).Value = zhi_j(L)
+            Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(L + 14).Value = da_j(L)
+            Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(L + 20).Value = chuan_j(L)
+            Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(L + 26).Value = yu_j(L)
         Next
         For L = 2 To Dgw_v.ColumnCount - 1
             Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(L).Style.ForeColor = Color.Black

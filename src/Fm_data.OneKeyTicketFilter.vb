@@ -59,7 +59,7 @@ Partial Public Class Fm_data
             d = Val(Cmb_d_q.Text)
         End If
 
-        Dim tq As String = "", tf As String = "", S_开心8_前区1 As String = "01 02 03 04 05"
+        Dim tq As String = "", tf As String = "", 上期号码 As String = "01 02 03 04 05"
         ' The bar steps once per 100 grid rows, empty ones included, e.g. 250 rows give Maximum 3.
         Bar.Value = 0 : Bar.Visible = True : Bar.Maximum = Int(Dgw_d.RowCount / 100) + 1
         For I = 0 To Dgw_d.RowCount - 1
@@ -74,12 +74,12 @@ Partial Public Class Fm_data
                     l = l + 1
                     ' For row 0 there is no earlier draw, so the starting literal stands in as the
                     ' previous draw.
-                    If I > 0 Then S_开心8_前区1 = Dgw_d.Rows(I - 1).Cells(1).Value.ToString
+                    If I > 0 Then 上期号码 = Dgw_d.Rows(I - 1).Cells(1).Value.ToString
                     tq = Dgw_d.Rows(I).Cells(0).Value
                     tf = Dgw_d.Rows(I).Cells(1).Value
 
                     tf = KFUN.F_sortstr(tf, 1)
-                    S_开心8_前区1 = KFUN.F_sortstr(S_开心8_前区1, 1)
+                    上期号码 = KFUN.F_sortstr(上期号码, 1)
 
 
                     ' Each draw filters from the complete ticket list, because the previous draw's
@@ -88,18 +88,18 @@ Partial Public Class Fm_data
                     ' Iterate from the last row down, so removing row b does not shift the rows
                     ' still to be visited.
                     For b = TblTZU.Rows.Count - 1 To 0 Step -1
-                        Dim 开心8投注 As String = TblTZU.Rows(b)(0)
+                        Dim 投注号码 As String = TblTZU.Rows(b)(0)
                         ' n = 1 means the ticket fails a rule and is removed. The rules are
                         ' checked in order, and later rules run only while n stays 0.
                         m = 0 : n = 0
                         ''============================相同重复号码===
-                        If KFUN.F_totalHe(S_开心8_前区1) = KFUN.F_totalHe(开心8投注) Then m = 1
+                        If KFUN.F_totalHe(上期号码) = KFUN.F_totalHe(投注号码) Then m = 1
                         If m > 0 Then
                             n = 1
                         Else
                             m = 0 : n = 0
                             ''===================连号=
-                            m = KFUN.F_linkNum(开心8投注)
+                            m = KFUN.F_linkNum(投注号码)
                             If m = 0 Or m > 3 Then
                                 n = 1
                             Else
@@ -107,9 +107,9 @@ Partial Public Class Fm_data
                                 ' Mid is 1-based, and stepping by 3 lands on each two-digit field
                                 ' of "NN NN NN NN NN". m counts matching pairs, e.g. 01 02 03 04
                                 ' 05 against 03 05 07 09 11 gives 2.
-                                For a = 1 To 开心8投注.Length Step 3
-                                    For g = 1 To S_开心8_前区1.Length Step 3
-                                        If Mid(开心8投注, a, 2) = Mid(S_开心8_前区1, g, 2) Then
+                                For a = 1 To 投注号码.Length Step 3
+                                    For g = 1 To 上期号码.Length Step 3
+                                        If Mid(投注号码, a, 2) = Mid(上期号码, g, 2) Then
                                             m = m + 1
                                         End If
                                     Next
@@ -120,7 +120,7 @@ Partial Public Class Fm_data
                                 Else
                                     m = 0 : n = 0
                                     '=================判断和波立是否冲突======
-                                    m = KFUN.F_boli(开心8投注, S_开心8_前区1, 0)
+                                    m = KFUN.F_boli(投注号码, 上期号码, 0)
 
                                     If m > 1 Then
                                         n = 1
@@ -128,7 +128,7 @@ Partial Public Class Fm_data
                                         m = 0 : n = 0
                                         '=======================================
                                         '====================================分布号码区数==
-                                        m = KFUN.F_Polymerize(开心8投注, 0)
+                                        m = KFUN.F_Polymerize(投注号码, 0)
 
                                         If m < 1 Or m > 3 Then
                                             n = 1
@@ -136,7 +136,7 @@ Partial Public Class Fm_data
                                             m = 0 : n = 0
                                             '========================================================================
                                             '=======符合分段刚码===============
-                                            m = KFUN.F_haoDuan(开心8投注, 0, 1)
+                                            m = KFUN.F_haoDuan(投注号码, 0, 1)
 
                                             If m < 1 Or m > 2 Then
                                                 n = 1
@@ -164,7 +164,7 @@ Partial Public Class Fm_data
                     ' actual draw would have survived the same rules, so a change to one chain
                     ' needs the same change here.
                     m = 0 : n = 0
-                    If KFUN.F_totalHe(S_开心8_前区1) = KFUN.F_totalHe(tf) Then m = 1
+                    If KFUN.F_totalHe(上期号码) = KFUN.F_totalHe(tf) Then m = 1
                     If m > 0 Then
                         n = 1
                     Else
@@ -176,8 +176,8 @@ Partial Public Class Fm_data
                         Else
                             n = 0 : m = 0
                             For a = 1 To tf.Length Step 3
-                                For g = 1 To S_开心8_前区1.Length Step 3
-                                    If Mid(tf, a, 2) = Mid(S_开心8_前区1, g, 2) Then
+                                For g = 1 To 上期号码.Length Step 3
+                                    If Mid(tf, a, 2) = Mid(上期号码, g, 2) Then
                                         m = m + 1
                                     End If
                                 Next
@@ -187,7 +187,7 @@ Partial Public Class Fm_data
                             Else
                                 m = 0 : n = 0
                                 '=================判断和波立是否冲突======
-                                m = KFUN.F_boli(tf, S_开心8_前区1, 0)
+                                m = KFUN.F_boli(tf, 上期号码, 0)
 
                                 If m > 1 Then
                                     n = 1
@@ -315,7 +315,7 @@ Partial Public Class Fm_data
     Private Sub S_TEST()
         Dim I As Integer, a As Integer = 0, b As String = ""
         Dim tz_cot(300) As Integer
-        Dim S_开心8_前区1 As String = "01 02 03 04 05"
+        Dim 上期号码 As String = "01 02 03 04 05"
         Dim II As Integer, III As Integer, IIII As Integer, IIIII As Integer
 
         For I = 1 To 7
@@ -328,7 +328,7 @@ Partial Public Class Fm_data
 
                                 ' a is used as an index into tz_cot, so it must fall between 0 and
                                 ' 300.
-                                a = KFUN.F_Acss(b, S_开心8_前区1, 2)
+                                a = KFUN.F_Acss(b, 上期号码, 2)
                                 tz_cot(a) = tz_cot(a) + 1
 
                             End If

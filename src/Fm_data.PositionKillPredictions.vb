@@ -106,7 +106,7 @@ Partial Public Class Fm_data
         ' The bar advances once per 100 loop passes, so 250 rows give a maximum of 3.
         Bar.Maximum = Int(Dgw_d.RowCount / 100) + 1
         Dim gs33(3) As Integer
-        Dim gsx(2), Gs_ok(2), Gs_S(2), Gs_S0(2), gs_max(2), Gs_min(2) As Integer
+        Dim gsx(2), Gs_ok(2), Gs_S(2), Gs_S0(2), Gs_dui(2), Gs_Smax(2) As Integer
         For I = 0 To DW_lx_Q
             N = N + 1
             M = M + 1
@@ -154,14 +154,14 @@ Partial Public Class Fm_data
                             rs3 = rs3 + 1
                             ' A miss closes the current run of hits; Gs_S0 keeps the longest run seen.
                             ' A run still open after the last row is closed after the loop.
-                            If gs_max(wzh1) < Gs_S0(wzh1) Then Else Gs_S0(wzh1) = gs_max(wzh1)
-                            gs_max(wzh1) = 0
+                            If Gs_dui(wzh1) < Gs_S0(wzh1) Then Else Gs_S0(wzh1) = Gs_dui(wzh1)
+                            Gs_dui(wzh1) = 0
                             Gs_S(wzh1) = Gs_S(wzh1) + 1
                         Else
-                            ' A hit closes the current run of misses; Gs_min keeps the longest.
-                            If Gs_S(wzh1) < Gs_min(wzh1) Then Else Gs_min(wzh1) = Gs_S(wzh1)
+                            ' A hit closes the current run of misses; Gs_Smax keeps the longest.
+                            If Gs_S(wzh1) < Gs_Smax(wzh1) Then Else Gs_Smax(wzh1) = Gs_S(wzh1)
                             Gs_S(wzh1) = 0
-                            gs_max(wzh1) = gs_max(wzh1) + 1
+                            Gs_dui(wzh1) = Gs_dui(wzh1) + 1
                         End If
                     Next wzh
                 End If
@@ -220,8 +220,8 @@ Partial Public Class Fm_data
         Next I
         ' Close the runs still open after the last draw.
         For wzh1 = 0 To Gs_S.Length - 1
-            If gs_max(wzh1) >= Gs_S0(wzh1) Then Gs_S0(wzh1) = gs_max(wzh1)
-            If Gs_S(wzh1) >= Gs_min(wzh1) Then Gs_min(wzh1) = Gs_S(wzh1)
+            If Gs_dui(wzh1) >= Gs_S0(wzh1) Then Gs_S0(wzh1) = Gs_dui(wzh1)
+            If Gs_S(wzh1) >= Gs_Smax(wzh1) Then Gs_Smax(wzh1) = Gs_S(wzh1)
         Next
         Bar.Value = 0
         Bar.Visible = False
@@ -279,7 +279,7 @@ Partial Public Class Fm_data
         Dgw_v.Rows.Add("", "最大连错")
         For I = 3 To Dgw_v.ColumnCount - 3 Step 2
             Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(I).
-                         Value = Gs_min((I - 1) / 2 - 1).ToString
+                         Value = Gs_Smax((I - 1) / 2 - 1).ToString
         Next
         Dgw_v.Rows.Add("", "最大连对")
         For I = 3 To Dgw_v.ColumnCount - 3 Step 2

@@ -3,7 +3,7 @@ Partial Public Class Fm_data
     '▓ 对数据窗体 dgw_d 进行操作
 
     '== 独胆1X15 ================
-    Private Sub S_YC_N11a14()
+    Private Sub S_YC_N11a15()
 
         ' Clearing the grid first keeps repeated runs from stacking columns and rows.
         dgw_v.RowCount = 0

@@ -110,9 +110,9 @@ Partial Public Class Fm_data
                 J_p = Val(Mid(W_dd, 2, 1)) + Val(Mid(W_dd, 14, 1))
                 J_p = J_p Mod 10
                 J_w = Val(Mid(W_dd, 10, 2)) - Val(Mid(W_dd, 4, 2))
-                Dim Jihe(9) As Integer '计算尾位积合
+                Dim Chuwei(9) As Integer '开奖尾数
                 For J = 2 To W_dd.Length Step 3
-                    Jihe(Val(Mid(W_dd, J, 1))) = 1
+                    Chuwei(Val(Mid(W_dd, J, 1))) = 1
                 Next
                 Dim Jhe As String = ""
                 Dim Wei As String
@@ -168,7 +168,7 @@ Partial Public Class Fm_data
                 N = 0
                 For J = 1 To Code(8).Length
                     Dim K1 As Integer : K1 = Val(Mid(Code(8), J, 1))
-                    If Jihe(K1) = 1 Then N = 1 : Exit For
+                    If Chuwei(K1) = 1 Then N = 1 : Exit For
                 Next
                 ' This check is the other way round: "×" marks a draw where none of the predicted
                 ' unit digits came out.

@@ -241,7 +241,7 @@ Partial Public Class Fm_data
         ElseIf str = "第6-10项" Then
             S_YC_N6a10()
         ElseIf str = "第11-15项" Then
-            S_YC_N11a14()
+            S_YC_N11a15()
         ElseIf str = "任选预测项总容错" Then
             S_JH_RC()
         ElseIf str = "一键中奖验证结果" Then

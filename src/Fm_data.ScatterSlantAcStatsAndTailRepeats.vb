@@ -436,7 +436,7 @@ Partial Public Class Fm_data
 
 
         Dim newdata, newdata1, newdata2, newdata4 As String
-        Dim aaa(5) As Integer
+        Dim cdTJ(5) As Integer
         newdata = ""
         newdata1 = ""
         newdata2 = ""
@@ -475,8 +475,8 @@ Partial Public Class Fm_data
                 If ts > ts1 - tq Then
                     Dgw_v.Rows.Add(newdata, newdata1, newdata2.Length, newdata2.PadLeft(6))
                     ' The index is the group length, which is at most 5 for a five-number draw. A
-                    ' longer group would run past the end of aaa.
-                    aaa(newdata2.Length) = aaa(newdata2.Length) + 1
+                    ' longer group would run past the end of cdTJ.
+                    cdTJ(newdata2.Length) = cdTJ(newdata2.Length) + 1
                 End If
 
             End If
@@ -549,9 +549,9 @@ Partial Public Class Fm_data
         newdata = ""
         newdata1 = ""
 
-        ' Starts at length 3, so counts for shorter groups are kept in aaa but not listed.
-        For ii = 3 To aaa.Length - 1
-            newdata = newdata & "【" & ii.ToString & "】:" & aaa(ii).ToString.PadLeft(4) & " " & Format(aaa(ii) / itq * 100, "0").PadLeft(3) & "%" & vbCrLf
+        ' Starts at length 3, so counts for shorter groups are kept in cdTJ but not listed.
+        For ii = 3 To cdTJ.Length - 1
+            newdata = newdata & "【" & ii.ToString & "】:" & cdTJ(ii).ToString.PadLeft(4) & " " & Format(cdTJ(ii) / itq * 100, "0").PadLeft(3) & "%" & vbCrLf
         Next
 
 

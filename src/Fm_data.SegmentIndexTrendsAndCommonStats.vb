@@ -104,7 +104,7 @@ Partial Public Class Fm_data
         Bar.Maximum = Int(CDbl(Dgw_d.RowCount) / 100) + 1
         Dim iqi As String = ""
         Dim zhsss As String = ""
-        Dim dfd(4) As Integer '遗漏
+        Dim Yl(4) As Integer '遗漏
         Dim K1(4) As Integer
 
         For a = 0 To Dgw_d.RowCount - 1
@@ -126,20 +126,20 @@ Partial Public Class Fm_data
                     ' For Integer, Nothing is 0, so this tests that the segment got at least one
                     ' number. The count picks its circled digit from s4, which covers 0 to 10.
                     If s6(b) <> Nothing Then
-                        If dfd(b) > K1(b) Then K1(b) = dfd(b)
+                        If Yl(b) > K1(b) Then K1(b) = Yl(b)
                         ' KM marks a segment hit in this draw; the loop below turns it into 0 and
                         ' adds one to every other counter. The gap before the hit goes into the
                         ' maximum first, so the maximum covers every draw, not only the shown
                         ' ones.
-                        dfd(b) = KM
+                        Yl(b) = KM
                     End If
                 Next
 
-                For b = 0 To dfd.Length - 1
-                    If dfd(b) <> KM Then
-                        dfd(b) = dfd(b) + 1
+                For b = 0 To Yl.Length - 1
+                    If Yl(b) <> KM Then
+                        Yl(b) = Yl(b) + 1
                     Else
-                        dfd(b) = 0
+                        Yl(b) = 0
                     End If
                 Next
                 '-------------------------
@@ -154,8 +154,8 @@ Partial Public Class Fm_data
 
                         Else
                             ' Misses of 358 or more are shown as ○ instead of a count.
-                            If dfd(b) < 358 Then
-                                Dgw_v.Rows(ii - 1).Cells(b + 3).Value = dfd(b)
+                            If Yl(b) < 358 Then
+                                Dgw_v.Rows(ii - 1).Cells(b + 3).Value = Yl(b)
                             Else
                                 Dgw_v.Rows(ii - 1).Cells(b + 3).Value = "○"
                             End If
@@ -287,7 +287,7 @@ Partial Public Class Fm_data
         Bar.Visible = True
         Bar.Maximum = Int(CDbl(Dgw_d.RowCount) / 100) + 1
         Dim fenw(2) As Integer
-        Dim zuixiao(2) As Integer
+        Dim zuida(2) As Integer
         Dim zhoushu(2) As Integer
         For a = 0 To Dgw_d.RowCount - 1
             k1 = 0
@@ -305,7 +305,7 @@ Partial Public Class Fm_data
                 ss = Dgw_d.Rows(a).Cells(1).Value
                 ss = KFUN.F_sortstr(ss, 1)
                 bjm = KFUN.F_sortstr(bjm, 1)
-                ' k1 indexes fenw, zuixiao and zhoushu, which have only slots 0 to 2, and there
+                ' k1 indexes fenw, zuida and zhoushu, which have only slots 0 to 2, and there
                 ' are only three value columns, so each index function must return 0, 1 or 2.
                 If s = 0 Then k1 = KFUN.F_ToHeart(ss, Datacode)
                 If s = 1 Then k1 = KFUN.F_symmetry(ss, Datacode)
@@ -314,7 +314,7 @@ Partial Public Class Fm_data
                 If s = 4 Then k1 = KFUN.F_Acss(ss, bjm, Datacode)
                 ' Same miss counting as in S_zs_haoDuan: KM marks this draw's value and becomes 0
                 ' in the loop below.
-                If fenw(k1) > zuixiao(k1) Then zuixiao(k1) = fenw(k1)
+                If fenw(k1) > zuida(k1) Then zuida(k1) = fenw(k1)
                 fenw(k1) = KM
 
                 For b = 0 To fenw.Length - 1
@@ -376,14 +376,14 @@ Partial Public Class Fm_data
             Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(a).Style.BackColor = Color.PaleGreen
             Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(a).Style.ForeColor = Color.Black
         Next
-        For a = 0 To zuixiao.Length - 1
-            If zuixiao(a) > 358 Then zuixiao(a) = 0
+        For a = 0 To zuida.Length - 1
+            If zuida(a) > 358 Then zuida(a) = 0
         Next
 
         Dgw_v.Rows.Add("", "历史最大遗漏")
 
         For a = 3 To Dgw_v.ColumnCount - 1
-            Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(a).Value = zuixiao(a - 3)
+            Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(a).Value = zuida(a - 3)
             Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(a).Style.BackColor = Color.Khaki
             Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(a).Style.ForeColor = Color.Black
         Next

@@ -56,7 +56,7 @@ Partial Public Class Fm_data
         If e.Node.Text = "首尾合统计" Or e.Node.Text = "开奖顺序首尾合统计" Then S_TJ_allhw(4, 10) Else If e.Node.Text = "前3位合统计" Or e.Node.Text = "开奖顺序前3位合统计" Then S_TJ_allhw(1, 10) Else If e.Node.Text = "中3位合统计" Or e.Node.Text = "开奖顺序中3位合统计" Then S_TJ_allhw(2, 10) Else If e.Node.Text = "后3位合统计" Or e.Node.Text = "开奖顺序后3位合统计" Then S_TJ_allhw(3, 10) Else If e.Node.Text = "开奖合统计" Or e.Node.Text = "开奖顺序合统计" Then S_TJ_allhw(5, 10)
         If e.Node.Text = "尾组重现" Or e.Node.Text = "尾组重现统计" Then S_TJ_hiscwei() Else If e.Node.Text = "奖号重现" Or e.Node.Text = "任选五重现" Then S_TJ_HisX(0) Else If e.Node.Text = "前二直选重现" Then S_TJ_HisX(1) Else If e.Node.Text = "前二组选重现" Then S_TJ_HisX(2) Else If e.Node.Text = "前三直选重现" Then S_TJ_HisX(3) Else If e.Node.Text = "前三组选重现" Then S_TJ_HisX(4)
         If e.Node.Text = "大小顺序首尾合统计" Then S_TJ_allhw(4, 1) Else If e.Node.Text = "大小顺序前3位合统计" Then S_TJ_allhw(1, 1) Else If e.Node.Text = "大小顺序中3位合统计" Then S_TJ_allhw(2, 1) Else If e.Node.Text = "大小顺序后3位合统计" Then S_TJ_allhw(3, 1)
-        If e.Node.Text = "第1-5项" Then S_YC_N1a5() Else If e.Node.Text = "第6-10项" Then S_YC_N6a10() Else If e.Node.Text = "第11-15项" Then S_YC_N11a14()
+        If e.Node.Text = "第1-5项" Then S_YC_N1a5() Else If e.Node.Text = "第6-10项" Then S_YC_N6a10() Else If e.Node.Text = "第11-15项" Then S_YC_N11a15()
         If e.Node.Text = "任选预测项总容错" Then S_JH_RC()
         ' In this single-line nested If, the Else belongs to the inner test. Datacode 0 runs
         ' S_YC_KeyaWard_155, any other value runs S_YC_KeyaWard_115, and other node texts run

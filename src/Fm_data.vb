@@ -20,7 +20,7 @@ Partial Public Class Fm_data
     ''' Gainsboro-coloured row near the bottom of the grid. Only the views named in this list allow
     ''' marking. A trend view added to the menu must be added here too, or clicks on it do nothing.
     ''' </summary>
-    Private Sub Dgw_v_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles Dgw_v.CellMouseUp
+    Private Sub Dgw_v_CellMouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles Dgw_v.CellMouseUp
         ' Runs on the mouse-up: Mono's grid raises CellClick before it selects the clicked cell.
         Dim x As Integer
         Dim s As Integer = 0
@@ -585,24 +585,24 @@ Partial Public Class Fm_data
             s2 = Val(Cmb_d_q.Text)
         End If
 
-        Dim KJQH, sum As String
+        Dim KJQH, KJHM As String
 
         KJQH = ""
-        sum = ""
+        KJHM = ""
         For x = 0 To Dgw_d.Rows.Count - 1
             KJQH = ""
-            sum = ""
+            KJHM = ""
             If Not Dgw_d.Rows(x).Cells(1).Value.ToString = Nothing Then
                 c = c + 1
                 KJQH = Dgw_d.Rows(x).Cells(0).Value
 
-                sum = Dgw_d.Rows(x).Cells(1).Value
-                If s = 1 Then sum = KFUN.F_sortstr(sum, 1)
+                KJHM = Dgw_d.Rows(x).Cells(1).Value
+                If s = 1 Then KJHM = KFUN.F_sortstr(KJHM, 1)
 
                 ' Keeps the last s2 counted draws. With s1 = 120 and s2 = 50, draws 71 to 120 are
                 ' shown. If s2 exceeds s1, every draw is shown.
                 If c > s1 - s2 Then
-                    Dgw_v.Rows.Add(KJQH, sum)
+                    Dgw_v.Rows.Add(KJQH, KJHM)
                 End If
             End If
 
