@@ -154,8 +154,7 @@ Partial Public Class Fm_data
             Next
         Next
         ' Sorting runs before the summary rows are appended, so those rows stay at the bottom.
-        Dim Sources As ComponentModel.ListSortDirection = ComponentModel.ListSortDirection.Ascending
-        Dgw_v.Sort(Dgw_v.Columns(0), Sources)
+        Dgw_v.Sort(Dgw_v.Columns(0), ComponentModel.ListSortDirection.Ascending)
         Bar.Value = 0
         Bar.Visible = False
         For L = 0 To Dgw_v.ColumnCount - 1
@@ -285,8 +284,7 @@ Partial Public Class Fm_data
         L = 8 : Do : Dgw_v.Columns(L).DefaultCellStyle.BackColor = Color.LightBlue : Dgw_v.Columns(L + 6 * 2).DefaultCellStyle.BackColor = Color.LightBlue : L += 1 : Loop Until L > 13
         For L = 0 To Dgw_v.ColumnCount - 1 : Dgw_v.Columns(L).SortMode = DataGridViewColumnSortMode.NotSortable : Next
         '排序
-        Dim Sources As ComponentModel.ListSortDirection = ComponentModel.ListSortDirection.Ascending
-        Dgw_v.Sort(Dgw_v.Columns(0), Sources)
+        Dgw_v.Sort(Dgw_v.Columns(0), ComponentModel.ListSortDirection.Ascending)
         '排序--end
         For I = 0 To Dgw_d.RowCount - 1
             If Dgw_d.Rows(I).Cells(1).Value.ToString <> Nothing Then

@@ -139,10 +139,9 @@ Partial Public Class Fm_data
             Dgw_v.Columns(I).SortMode = DataGridViewColumnSortMode.NotSortable
             Dgw_v.Columns(I).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Next
-        Dim SM As System.ComponentModel.ListSortDirection = ComponentModel.ListSortDirection.Ascending
         ' The sort by period text runs before the summary rows are added, so those rows take no
         ' part in it.
-        Dgw_v.Sort(Dgw_v.Columns(0), SM)
+        Dgw_v.Sort(Dgw_v.Columns(0), ComponentModel.ListSortDirection.Ascending)
         Dgw_v.Rows.Add("开奖期", "【点击可模拟】")
         Dgw_v.Rows.Add("统计期数", N4)
         For I = 3 To Dgw_v.ColumnCount - 1
@@ -286,8 +285,7 @@ Partial Public Class Fm_data
             Dgw_v.Columns(I).SortMode = DataGridViewColumnSortMode.NotSortable
             Dgw_v.Columns(I).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Next
-        Dim SM As System.ComponentModel.ListSortDirection = ComponentModel.ListSortDirection.Ascending
-        Dgw_v.Sort(Dgw_v.Columns(0), SM)
+        Dgw_v.Sort(Dgw_v.Columns(0), ComponentModel.ListSortDirection.Ascending)
         Dgw_v.Rows.Add("开奖期", "【点击可模拟】")
         Dgw_v.Rows.Add("统计期数", N4)
         For I = 3 To Dgw_v.ColumnCount - 1
@@ -387,10 +385,8 @@ Partial Public Class Fm_data
         For I = 0 To Dgw_v.ColumnCount - 1 '-----datagridview禁止排序-----
             Dgw_v.Columns(I).SortMode = DataGridViewColumnSortMode.NotSortable
         Next
-        Dim SM As System.ComponentModel.ListSortDirection
-        SM = ComponentModel.ListSortDirection.Ascending
         ' The grid is still empty when sorted, so draws are listed in Dgw_d order.
-        Dgw_v.Sort(Dgw_v.Columns(0), SM)
+        Dgw_v.Sort(Dgw_v.Columns(0), ComponentModel.ListSortDirection.Ascending)
 
 
         '----遗漏统计--

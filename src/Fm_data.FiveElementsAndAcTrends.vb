@@ -385,7 +385,6 @@ Partial Public Class Fm_data
         Dim R, C, ac, Qishu, KCS, Open_q, Ci, Bc As Integer
         Dim Num(), Num1(), Num2() As Integer
         Dim Opens, Opens_s As String
-        Dim d As System.ComponentModel.ListSortDirection
         For R = 0 To column1.Length - 1
             column1(R) = New DataGridViewTextBoxColumn
             Dgw_v.Columns.Add(column1(R))
@@ -497,10 +496,9 @@ Partial Public Class Fm_data
             Dgw_v.Columns(R).SortMode = DataGridViewColumnSortMode.NotSortable '如果不是数字则不要象文本列优先排序                     
             Dgw_v.Columns(R).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter '居中对齐
         Next
-        d = System.ComponentModel.ListSortDirection.Ascending
         ' The sort runs only after every data row is in place, because the loop addresses rows by
         ' C - 1. The summary rows are added afterwards, so they stay at the bottom.
-        Dgw_v.Sort(Dgw_v.Columns(0), d)
+        Dgw_v.Sort(Dgw_v.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
         '***************************************************************************
         Dgw_v.Rows.Add("开奖期", "【点击可模拟】")
         Dgw_v.Rows.Add("统计期数", C) ''统计期数

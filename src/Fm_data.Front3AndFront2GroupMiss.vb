@@ -19,7 +19,6 @@ Partial Public Class Fm_data
         Dim KJ1, KJ2 As String
         Dim old_z(), old1_z(), old2_z() As Integer
         Dim z1_zhang(), z2_zhang(), z3_zhang() As Integer
-        Dim s_DC As ListSortDirection
         For ii = 0 To col.Length - 1
             col(ii) = New DataGridViewTextBoxColumn
             Dgw_v.Columns.Add(col(ii))
@@ -200,9 +199,8 @@ Partial Public Class Fm_data
             Dgw_v.Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable
             Dgw_v.Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Next
-        s_DC = ListSortDirection.Ascending
         ' The footer rows are added after the sort so they are not mixed in among the draws.
-        Dgw_v.Sort(Dgw_v.Columns(0), s_DC)
+        Dgw_v.Sort(Dgw_v.Columns(0), ListSortDirection.Ascending)
         Dgw_v.Rows.Add("开奖期", "[点击可模拟]")
         Dgw_v.Rows.Add("统计期数", S3)
         For i = 3 To 13
@@ -269,7 +267,6 @@ Partial Public Class Fm_data
         Dim col(13) As DataGridViewTextBoxColumn
         Dim jg, j13(), j12() As Integer
         Dim KJ1, KJ2 As String
-        Dim s_DC As ListSortDirection
         For ii = 0 To col.Length - 1
             col(ii) = New DataGridViewTextBoxColumn
             Dgw_v.Columns.Add(col(ii))
@@ -367,8 +364,7 @@ Partial Public Class Fm_data
             Dgw_v.Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable
             Dgw_v.Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Next
-        s_DC = ListSortDirection.Ascending
-        Dgw_v.Sort(Dgw_v.Columns(0), s_DC)
+        Dgw_v.Sort(Dgw_v.Columns(0), ListSortDirection.Ascending)
         Dgw_v.Rows.Add("开奖期", "[点击可模拟]")
         Dgw_v.Rows.Add("统计期数", S3)
         For i = 3 To 13

@@ -157,11 +157,9 @@ Partial Public Class Fm_data
             Dgw_v.Columns(A).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Next
 
-        Dim path As System.ComponentModel.ListSortDirection
-        path = System.ComponentModel.ListSortDirection.Ascending
         ' The sort runs before the summary rows are added, so they stay at the bottom. The
         ' NotSortable columns keep the user from moving them.
-        Dgw_v.Sort(Dgw_v.Columns(0), path) '按第一列升序排列
+        Dgw_v.Sort(Dgw_v.Columns(0), System.ComponentModel.ListSortDirection.Ascending) '按第一列升序排列
         '================================
         '=============================
         Dgw_v.Rows.Add("开奖期", "[点击可模拟]")
@@ -401,9 +399,7 @@ Partial Public Class Fm_data
             Dgw_v.Columns(A).SortMode = DataGridViewColumnSortMode.NotSortable
         Next
 
-        Dim path As System.ComponentModel.ListSortDirection
-        path = System.ComponentModel.ListSortDirection.Ascending
-        Dgw_v.Sort(Dgw_v.Columns(0), path) '按第一列升序排列
+        Dgw_v.Sort(Dgw_v.Columns(0), System.ComponentModel.ListSortDirection.Ascending) '按第一列升序排列
         '统计尾组长度次数及比率
         WJ = ""
         For A = 3 To 5 '形成统计区文本

@@ -159,11 +159,9 @@ Partial Public Class Fm_data
             Dgw_v.Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable
             Dgw_v.Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Next
-        Dim fx As System.ComponentModel.ListSortDirection
-        fx = System.ComponentModel.ListSortDirection.Ascending
         ' Sorting before the summary rows are added keeps them out of the order. Column 0 holds
         ' the draw ids as strings, so the order is textual.
-        Dgw_v.Sort(Dgw_v.Columns(0), fx)
+        Dgw_v.Sort(Dgw_v.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
         Dgw_v.Rows.Add("开奖期", "[点击可模拟]")
 
         Dgw_v.Rows.Add("统计期数", d_temp)
@@ -355,10 +353,8 @@ Partial Public Class Fm_data
             Dgw_v.Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable
             Dgw_v.Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Next
-        Dim fx As System.ComponentModel.ListSortDirection
 
-        fx = System.ComponentModel.ListSortDirection.Ascending
-        Dgw_v.Sort(Dgw_v.Columns(0), fx)
+        Dgw_v.Sort(Dgw_v.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
         Dgw_v.Rows.Add("开奖期", "[点击可模拟]")
         Dgw_v.Rows.Add("统计期数", n)
         Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(2).Style.Alignment = DataGridViewContentAlignment.BottomRight

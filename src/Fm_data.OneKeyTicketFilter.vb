@@ -43,9 +43,7 @@ Partial Public Class Fm_data
         For I = 0 To Dgw_v.ColumnCount - 1
             Dgw_v.Columns(I).SortMode = DataGridViewColumnSortMode.NotSortable
         Next
-        Dim xy As System.ComponentModel.ListSortDirection
-        xy = System.ComponentModel.ListSortDirection.Ascending
-        Dgw_v.Sort(Dgw_v.Columns(0), xy)
+        Dgw_v.Sort(Dgw_v.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
         For I = 0 To Dgw_d.RowCount - 1
             ' Comparing a string to Nothing treats Nothing as "", so this counts rows whose result
             ' cell is non-empty. A cell whose Value is Nothing would throw at ToString.

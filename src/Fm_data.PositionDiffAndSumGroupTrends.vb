@@ -103,8 +103,7 @@ Partial Public Class Fm_data
             Dgw_v.Columns(CC).SortMode = DataGridViewColumnSortMode.NotSortable
         Next
 
-        Dim OT As System.ComponentModel.ListSortDirection = System.ComponentModel.ListSortDirection.Ascending
-        Dgw_v.Sort(Dgw_v.Columns.Item(0), OT)
+        Dgw_v.Sort(Dgw_v.Columns.Item(0), System.ComponentModel.ListSortDirection.Ascending)
 
 
         ' Rows whose result cell is empty are skipped everywhere, so TS1 counts only draws with a
@@ -466,11 +465,10 @@ Partial Public Class Fm_data
             Dgw_v.Columns.Item(KI).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Next KI
 
-        Dim OT As System.ComponentModel.ListSortDirection = System.ComponentModel.ListSortDirection.Ascending
 
         ' Sorting happens before the summary rows are added, so they stay at the bottom. Period
         ' strings sort as text.
-        Dgw_v.Sort(Dgw_v.Columns.Item(0), OT)
+        Dgw_v.Sort(Dgw_v.Columns.Item(0), System.ComponentModel.ListSortDirection.Ascending)
 
         Dgw_v.Rows.Add("开奖期", "【点击可模拟】")
         Dgw_v.Rows.Add("统计期数", Y2)

@@ -82,9 +82,7 @@ Partial Public Class Fm_data
         For I = 0 To Dgw_v.ColumnCount - 1
             Dgw_v.Columns(I).SortMode = DataGridViewColumnSortMode.NotSortable
         Next I
-        Dim sortOrder As ComponentModel.ListSortDirection
-        sortOrder = ComponentModel.ListSortDirection.Ascending
-        Dgw_v.Sort(Dgw_v.Columns(0), sortOrder)
+        Dgw_v.Sort(Dgw_v.Columns(0), ComponentModel.ListSortDirection.Ascending)
         '--------按指定方式排序
         For I = 0 To Dgw_d.RowCount - 1
             If Dgw_d.Rows(I).Cells(1).Value.ToString <> Nothing Then wks = wks + 1

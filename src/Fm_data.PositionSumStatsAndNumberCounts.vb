@@ -264,8 +264,7 @@ Partial Public Class Fm_data
         Next
         ' The sort runs after the repeat marks, so marks compare neighbours in Dgw_d order, not
         ' sorted order.
-        Dim Dirc As System.ComponentModel.ListSortDirection = System.ComponentModel.ListSortDirection.Ascending
-        Me.Dgw_v.Sort(Me.Dgw_v.Columns(0), Dirc)
+        Me.Dgw_v.Sort(Me.Dgw_v.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
         ' The label row is added after the sort so it stays at the bottom.
         Me.Dgw_v.Rows.Add()
         For b = 2 To Me.Dgw_v.ColumnCount - 1
@@ -475,8 +474,7 @@ Partial Public Class Fm_data
             Me.Dgw_v.Columns(a).SortMode = DataGridViewColumnSortMode.NotSortable
             Me.Dgw_v.Columns(a).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Next
-        Dim Dirc As System.ComponentModel.ListSortDirection = System.ComponentModel.ListSortDirection.Ascending
-        Me.Dgw_v.Sort(Me.Dgw_v.Columns(0), Dirc)
+        Me.Dgw_v.Sort(Me.Dgw_v.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
         Me.Dgw_v.Rows.Add()
         For b = 2 To Me.Dgw_v.ColumnCount - 1
             If b < Me.Dgw_v.ColumnCount - 1 Then

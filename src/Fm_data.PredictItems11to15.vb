@@ -85,9 +85,7 @@ Partial Public Class Fm_data
         For mi_a = 0 To dgw_v.ColumnCount - 1
             dgw_v.Columns(mi_a).SortMode = DataGridViewColumnSortMode.NotSortable
         Next
-        Dim direction As System.ComponentModel.ListSortDirection
-        direction = System.ComponentModel.ListSortDirection.Ascending
-        dgw_v.Sort(dgw_v.Columns(0), direction)
+        dgw_v.Sort(dgw_v.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
 
         For mi_a = 0 To Dgw_d.RowCount - 1
             ' Comparing a String with Nothing treats Nothing as empty, so this counts the rows

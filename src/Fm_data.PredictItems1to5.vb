@@ -51,9 +51,7 @@ Partial Public Class Fm_data
         For i = 0 To Dgw_v.ColumnCount - 1
             Dgw_v.Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable
         Next
-        Dim sort_ As System.ComponentModel.ListSortDirection
-        sort_ = System.ComponentModel.ListSortDirection.Ascending
-        Dgw_v.Sort(Dgw_v.Columns(0), sort_)
+        Dgw_v.Sort(Dgw_v.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
         For i = 0 To Dgw_d.RowCount - 1
             If Dgw_d.Rows(i).Cells(1).Value.ToString <> Nothing Then n_cou = n_cou + 1
         Next

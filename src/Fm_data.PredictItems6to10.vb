@@ -21,7 +21,6 @@ Partial Public Class Fm_data
         Dim ww As String()
         Dim m1, m2, m3, m4 As String
         Dim m5 As String
-        Dim s As System.ComponentModel.ListSortDirection
 
         '-----虚拟开奖号
         For r = Dgw_d.RowCount - 1 To 0 Step -1
@@ -84,8 +83,7 @@ Partial Public Class Fm_data
         For r = 0 To Dgw_v.ColumnCount - 1
             Dgw_v.Columns(r).SortMode = DataGridViewColumnSortMode.NotSortable
         Next r
-        s = System.ComponentModel.ListSortDirection.Ascending
-        Dgw_v.Sort(Dgw_v.Columns(0), s)
+        Dgw_v.Sort(Dgw_v.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
         '-----
         For r = 0 To Dgw_d.RowCount - 1
             If Dgw_d.Rows(r).Cells(1).Value.ToString <> Nothing Then i = i + 1 '横行数

@@ -46,14 +46,12 @@ Partial Public Class Fm_data
         ' Jhc starts with this fixed digit string, and the first scored rows (I <= 2) use it
         ' because they have no three earlier draws.
         W_code = "" : W_dd = "" : Jhc = "815945766788423467842978651289197267495245158738927558597165971637852427572737324568975256782366824678653799" : W_number = ""
-        Dim SortDirection As System.ComponentModel.ListSortDirection
         For I = 0 To Dgw_v.ColumnCount - 1
             Dgw_v.Columns(I).SortMode = DataGridViewColumnSortMode.NotSortable
         Next
 
         '排序一下
-        SortDirection = System.ComponentModel.ListSortDirection.Ascending
-        Dgw_v.Sort(Dgw_v.Columns(0), SortDirection) ''设置排序方式和排序列
+        Dgw_v.Sort(Dgw_v.Columns(0), System.ComponentModel.ListSortDirection.Ascending) ''设置排序方式和排序列
 
         ''循环语句，为防止执行在中间新增行所以最后变量用常量
         For I = 0 To Dgw_d.RowCount - 1

@@ -177,10 +177,9 @@ Partial Public Class Fm_data
             Dgw_v.Columns(a).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Next
 
-        Dim s1x As System.ComponentModel.ListSortDirection = System.ComponentModel.ListSortDirection.Ascending
         ' Sorts the drawn rows by issue before the summary rows are added, so those stay at the
         ' bottom.
-        Dgw_v.Sort(Dgw_v.Columns(0), s1x)
+        Dgw_v.Sort(Dgw_v.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
         '增加信息行----------------------
         Dgw_v.Rows.Add("开奖期", "【点击可模拟】")
         Dgw_v.Rows.Add("统计期数", ii)
@@ -357,9 +356,8 @@ Partial Public Class Fm_data
             Dgw_v.Columns(a).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Next
 
-        Dim s1x As System.ComponentModel.ListSortDirection = System.ComponentModel.ListSortDirection.Ascending
         ' Sorted before the summary rows are added, so they stay at the bottom.
-        Dgw_v.Sort(Dgw_v.Columns(0), s1x)
+        Dgw_v.Sort(Dgw_v.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
         Dgw_v.Rows.Add("开奖期", "【点击可模拟】")
         Dgw_v.Rows.Add("统计期数", rex)
         For a = 3 To Dgw_v.ColumnCount - 1

@@ -154,10 +154,9 @@ Partial Public Class Fm_data
                 .Columns(Ptr).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
             Next
 
-            Dim Dgv1S As New System.ComponentModel.ListSortDirection ' 设置排序形式
-            Dgv1S = System.ComponentModel.ListSortDirection.Ascending
+            ' 设置排序形式
             ' The sort runs before the summary rows are added, so those rows stay below the draws.
-            .Sort(.Columns(0), Dgv1S)
+            .Sort(.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
             .Rows.Add("开奖期", "【点击可模拟】")
             .Rows.Add("统计期数", Nrow)
 
@@ -330,9 +329,8 @@ Partial Public Class Fm_data
                 .Columns(Ptr).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
             Next
 
-            Dim Dgv1S As New System.ComponentModel.ListSortDirection ' 设置排序形式
-            Dgv1S = System.ComponentModel.ListSortDirection.Ascending
-            .Sort(.Columns(0), Dgv1S)
+            ' 设置排序形式
+            .Sort(.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
             .Rows.Add("开奖期", "【点击可模拟】")
             .Rows.Add("统计期数", Nrow)
 
@@ -511,9 +509,8 @@ Partial Public Class Fm_data
                 .Columns(Ptr).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
             Next
 
-            Dim Dgv1S As New System.ComponentModel.ListSortDirection ' 设置排序形式
-            Dgv1S = System.ComponentModel.ListSortDirection.Ascending
-            .Sort(.Columns(0), Dgv1S)
+            ' 设置排序形式
+            .Sort(.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
             .Rows.Add("开奖期", "【点击可模拟】")
             .Rows.Add("统计期数", Nrow)
 

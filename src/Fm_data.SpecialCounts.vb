@@ -83,8 +83,7 @@ Partial Public Class Fm_data
         For I = 0 To Dgw_v.ColumnCount - 1
             Dgw_v.Columns(I).SortMode = DataGridViewColumnSortMode.NotSortable
         Next
-        Dim SO As System.ComponentModel.ListSortDirection = System.ComponentModel.ListSortDirection.Ascending
-        Dgw_v.Sort(Dgw_v.Columns(0), SO)
+        Dgw_v.Sort(Dgw_v.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
         '--------------------------------------------------------------
         For I = 0 To Me.Dgw_d.RowCount - 1
             ' In VB, comparing a string with Nothing also matches an empty string, so this counts

@@ -187,11 +187,9 @@ Partial Public Class Fm_data
         End If
 
 
-        Dim ols As ComponentModel.ListSortDirection
-        ols = ComponentModel.ListSortDirection.Ascending
         ' Ascending issue order puts the newest draws last. S_addcolumn_zs relies on this when it
         ' keeps the last N draws.
-        Dgw_d.Sort(Dgw_d.Columns(0), ols)
+        Dgw_d.Sort(Dgw_d.Columns(0), ComponentModel.ListSortDirection.Ascending)
 
         ' The menu must be rebuilt before the lookup below, which reads the new nodes.
         S_addvtreeiteam(Datacode)
@@ -613,11 +611,9 @@ Partial Public Class Fm_data
             Dgw_v.Columns(x).SortMode = DataGridViewColumnSortMode.NotSortable
             Dgw_v.Columns(x).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Next
-        Dim ols As ComponentModel.ListSortDirection
-        ols = ComponentModel.ListSortDirection.Ascending
         ' Code-driven sorting still works on non-sortable columns. This leaves the newest issue at
         ' the bottom.
-        Dgw_v.Sort(Dgw_v.Columns(0), ols)
+        Dgw_v.Sort(Dgw_v.Columns(0), ComponentModel.ListSortDirection.Ascending)
     End Sub
 
 End Class
