@@ -388,8 +388,7 @@ Partial Public Class Fm_data
                 ' m steps 1, 4, 7, and so on, so each Mid reads a whole two-digit number: "01 02
                 ' 03 04 05" sums to 15.
                 For m = 1 To Fstr.Length Step 3            '列循环，步长为3
-                    Dim t As Integer = CInt(Val(Mid(Fstr, m, 2)))
-                    he = he + t
+                    he = he + CInt(Val(Mid(Fstr, m, 2)))
                 Next
                 ' Indexed by the sum itself, so slots below 15 exist only to keep that indexing
                 ' direct.

@@ -130,23 +130,23 @@ Partial Public Class Fm_data
                 ' Before the hit resets the gap, a gap at least as long as the stored maximum
                 ' replaces it. The maximum only updates on a hit, so a gap still open after the
                 ' last row never counts toward 历史最大遗漏.
-                If CType(Num_jin(wx(0)), Integer) < CType(Num_jin2(wx(0)), Integer) Then
+                If Num_jin(wx(0)) < Num_jin2(wx(0)) Then
                 Else
                     Num_jin2(wx(0)) = Num_jin(wx(0))
                 End If
-                If CType(Num_mu(wx(1)), Integer) < CType(Num_mu2(wx(1)), Integer) Then
+                If Num_mu(wx(1)) < Num_mu2(wx(1)) Then
                 Else
                     Num_mu2(wx(1)) = Num_mu(wx(1))
                 End If
-                If CType(Num_shui(wx(2)), Integer) < CType(Num_shui2(wx(2)), Integer) Then
+                If Num_shui(wx(2)) < Num_shui2(wx(2)) Then
                 Else
                     Num_shui2(wx(2)) = Num_shui(wx(2))
                 End If
-                If CType(Num_huo(wx(3)), Integer) < CType(Num_huo2(wx(3)), Integer) Then
+                If Num_huo(wx(3)) < Num_huo2(wx(3)) Then
                 Else
                     Num_huo2(wx(3)) = Num_huo(wx(3))
                 End If
-                If CType(Num_tu(wx(4)), Integer) < CType(Num_tu2(wx(4)), Integer) Then
+                If Num_tu(wx(4)) < Num_tu2(wx(4)) Then
                 Else
                     Num_tu2(wx(4)) = Num_tu(wx(4))
                 End If
@@ -449,7 +449,7 @@ Partial Public Class Fm_data
                 ' Here Num1 holds the longest gap and Num2 the hit count, the reverse of the 1 and
                 ' 2 suffixes in S_zs_wx. The same update-on-hit rule applies, so a trailing open
                 ' gap never reaches Num1.
-                If CType(Num(ac), Integer) < CType(Num1(ac), Integer) Then
+                If Num(ac) < Num1(ac) Then
                 Else
                     Num1(ac) = Num(ac)
                 End If

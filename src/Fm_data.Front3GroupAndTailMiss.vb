@@ -214,7 +214,7 @@ Partial Public Class Fm_data
     ''' </summary>
     Private Sub S_zs_ylwei()
         '遗漏_尾数分布'
-        Dim A, B, J, M1, j8, Q1, Q2, Q5, ln4, ln5, W3, W4, QJ As Integer
+        Dim A, B, J, M1, j8, Q1, Q2, Q5, ln4, ln5, W3, QJ As Integer
         Dim M() As Integer  '号码遗漏
         Dim M2() As Integer  '号码最大遗漏
         Dim M3() As Integer   '尾组长度次数
@@ -326,10 +326,9 @@ Partial Public Class Fm_data
                 M1 = Val(Mid(WV, WV.Length, 1)) '取期尾数
                 W3 = Z(M1)
                 Dim lp(9) As Integer
-                W4 = WJ.Length
                 ' From position 2 in steps of 3, this reads the units digit of each number. "03 07
                 ' 10 11 01" gives 3, 7, 0, 1 and 1. Digits that repeat are marked only once.
-                For B = 2 To W4 Step 3
+                For B = 2 To WJ.Length Step 3
                     lp(Val(Mid(WJ, B, 1))) = 1
                 Next
                 For B = 0 To 9

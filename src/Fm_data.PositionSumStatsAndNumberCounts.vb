@@ -154,8 +154,7 @@ Partial Public Class Fm_data
                 ' KHM is read from DG before DG is advanced below, so each sum uses the omission
                 ' count each number had going into this draw, not after it.
                 p1 = 0
-                Dim cf As Integer = QT.Length - 1
-                For b = 1 To cf
+                For b = 1 To QT.Length - 1
                     If Dx(QT(b)) = KM Then
                         p1 += 1
                         KHM(p1 - 1) = DG(QT(b))
@@ -576,10 +575,9 @@ Partial Public Class Fm_data
         For a = 1 To Balls
             ' Rounded to whole percent: 12 of 80 rows gives 15, shown as "15%"; anything rounding
             ' to 0 shows "-", and single digits are padded, e.g. " 5%".
-            Dim XSL As Double = Hm(a) / c * 100
             Dim Str As String
             Dim XSLV As String = ""
-            Str = Format(XSL, "00")
+            Str = Format(Hm(a) / c * 100, "00")
             If Str = "00" Then
                 XSLV = "-"
             Else

@@ -85,10 +85,10 @@ Partial Public Class Fm_data
                 MN = Dgw_d.Rows(i).Cells(0).Value.ToString
                 MH = Dgw_d.Rows(i).Cells(1).Value.ToString
                 If Datacode > 0 Then MH = Me.KFUN.F_sortstr(MH, 1)
-                Dim mm As Integer = 0, ml As Integer = 0, nStr As Integer = MH.Length
+                Dim mm As Integer = 0, ml As Integer = 0
                 ' Adds the character at positions 2, 5, 8 and so on, then keeps the last digit.
                 ' For "01,23,45,67,89" that is 1+3+5+7+9 = 25, giving 5.
-                For ii = 2 To nStr Step 3
+                For ii = 2 To MH.Length Step 3
                     mm += Val(Mid(MH, ii, 1))
                 Next : mm = mm Mod 10
                 ' Positions 2 and 14 are read. For "01,23,45,67,89" that is 1+9 = 10, giving 0.

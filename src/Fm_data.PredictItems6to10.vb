@@ -6,13 +6,11 @@ Partial Public Class Fm_data
         Dgw_v.RowCount = 0
         Dgw_v.ColumnCount = 0
 
-        Dim i, j, k, s1, s2, w, e, f, t, r, zz As Integer
+        Dim i, j, k, s2, w, f, t, r, zz As Integer
         i = 0
         j = 0
         k = 0
-        s1 = 0
         s2 = 0
-        e = 0
         f = 0
         t = 0
         zz = 0
@@ -141,8 +139,7 @@ Partial Public Class Fm_data
                 '-----开奖号
                 '-----生成开奖号特征码 0--不存在 1--存在  
                 j1 = New Integer(9) {}
-                s1 = Z.Length
-                For w = 2 To s1 Step 3
+                For w = 2 To Z.Length Step 3
                     j1(Val(Mid(Z, w, 1))) = 1
                 Next w
 
@@ -206,8 +203,7 @@ Partial Public Class Fm_data
 
                 '-----出尾杀
                 f = 0
-                e = ww(6).Length
-                For w = 1 To e
+                For w = 1 To ww(6).Length
                     t = Val(Mid(ww(6), w, 1))
                     If j1(t) = 1 Then f = f + 1
                 Next w

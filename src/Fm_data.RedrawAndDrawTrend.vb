@@ -268,7 +268,6 @@ Partial Public Class Fm_data
         Dim startRowid As Integer = 0 '起始行
         Dim lenRowid As Integer = 0 '计算行数
 
-        Dim nlen As Integer = 0
         Dim wei As Integer
 
         Dim rn As Integer = 0
@@ -300,10 +299,9 @@ Partial Public Class Fm_data
             If lenRowid <= 7 Then
                 str1a = Dgw_d.Rows(u).Cells(1).Value.ToString
 
-                nlen = str1a.Length
                 ' The draw text is two-digit numbers with one separator between them, for example
                 ' "01 05 09 10 11".
-                For c = 1 To nlen Step 3
+                For c = 1 To str1a.Length Step 3
                     wei = Val(Mid(str1a, c, 2))
                     shuzu(wei) = shuzu(wei) + 1 '出现的号码加1
                 Next
@@ -345,13 +343,10 @@ Partial Public Class Fm_data
         Dim dns As Integer = 0
         ' Every number must be 0 to 15 to fall inside this array. Index 0 is never counted.
         Dim shuzu(15) As Integer
-        Dim leng As Integer
-        leng = str1.Length
-        For c = 1 To leng Step 3
+        For c = 1 To str1.Length Step 3
             shuzu(Val(Mid(str1, c, 2))) = 1 '出现的号码设置为1,两组都出现则设置为2
         Next
-        leng = str2.Length
-        For c = 1 To leng Step 3
+        For c = 1 To str2.Length Step 3
             ' Only a number marked 1 is raised to 2, so a number repeated in str2 is still counted
             ' once.
             If shuzu(Val(Mid(str2, c, 2))) = 1 Then

@@ -542,7 +542,7 @@ Partial Public Class Fm_data
         Dim b(9) As Integer
         ' b is Integer, so the result is a number from 2 to 11 turned into text on return.
         For I = 0 To 9
-            b(I) = (I + 2).ToString
+            b(I) = I + 2
         Next
         Dim f, f1, f2 As String
         f1 = "35689454256977852245956256787454698973896475653468978846978265692297851594456293745485679742389752494"

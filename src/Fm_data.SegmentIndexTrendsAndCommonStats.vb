@@ -370,7 +370,7 @@ Partial Public Class Fm_data
 
         For a = 3 To Dgw_v.ColumnCount - 1
             ' Count, then the share of shown draws; for example 12 of 50 gives "12   24%".
-            Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(a).Value = zhoushu(a - 3) & Space(3) & Format(CDbl(zhoushu(a - 3) / rex * 100), "0").PadLeft(2) & "%"
+            Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(a).Value = zhoushu(a - 3) & Space(3) & Format(zhoushu(a - 3) / rex * 100, "0").PadLeft(2) & "%"
             Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(a).Style.BackColor = Color.PaleGreen
             Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(a).Style.ForeColor = Color.Black
         Next

@@ -159,8 +159,7 @@ Partial Public Class Fm_data
     ''' Redraws the current view with the new number of draws.
     ''' </summary>
     Private Sub Cmb_d_q_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmb_d_q.SelectedIndexChanged
-        Dim s As String = Mid(lb_wn_data.Text, 6, lb_wn_data.Text.Length)
-        S_changcLOT(s)
+        S_changcLOT(Mid(lb_wn_data.Text, 6, lb_wn_data.Text.Length))
     End Sub
 
     ''' <summary>

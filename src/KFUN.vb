@@ -192,8 +192,7 @@ Public Class KFUN
     '=返回是否质数=
     Function F_zh_str(ByVal s As String) As Object
         ' Val reads the leading number, so "07" becomes 7 and non-numeric text becomes 0.
-        Dim b As Integer = Val(s)
-        Return F_zh_int(b)
+        Return F_zh_int(Val(s))
     End Function
 
     ''' <summary>
@@ -330,10 +329,9 @@ Public Class KFUN
 
     '=跨度=
     Function F_Kuadu(ByVal str As String, ByVal kd As Integer) As Object
-        Dim a, k, n, m, b, mn As Integer
+        Dim a, n, m, b, mn As Integer
 
         n = 1
-        k = 0
         b = 1
         m = -1
         mn = 100
@@ -351,8 +349,7 @@ Public Class KFUN
             If v >= m Then m = v
             If v <= mn Then mn = v
         Next
-        k = m - mn
-        Return k
+        Return m - mn
     End Function
 
     '=AC值=
@@ -492,8 +489,7 @@ Public Class KFUN
         c = 0
         For x = 1 To str.Length Step n
             c += 1
-            Dim v As Integer = Val(Mid(str, x, b))
-            arr(c - 1) = v
+            arr(c - 1) = Val(Mid(str, x, b))
         Next
         If kd = 1 Then
             For x = 0 To arr.Length - 2
@@ -513,11 +509,10 @@ Public Class KFUN
         ' The result is the distance from the smallest number down to the pool's low end plus the
         ' distance from the largest up to its top. kd picks the pool: 1 to 35, 33, 22, 15, 11,
         ' digits 0 to 9, or 1 to 12. Example kd = 5 with "02 04 06 08 10": 1 + 1 = 2.
-        Dim a, mx, mn, top, low, n, k, b As Integer
+        Dim a, mx, mn, top, low, n, b As Integer
         mx = -100
         mn = 100
         n = 1
-        k = 0
         b = 0
         top = 0
         low = 0
@@ -561,8 +556,7 @@ Public Class KFUN
             If Val(Mid(str, a, b)) <= mn Then mn = Val(Mid(str, a, b))
             If Val(Mid(str, a, b)) >= mx Then mx = Val(Mid(str, a, b))
         Next
-        k = mn - low + (top - mx)
-        Return k
+        Return mn - low + (top - mx)
     End Function
 
     '=和值尾数=
@@ -596,7 +590,6 @@ Public Class KFUN
     Function F_TransCtR(ByVal s As Integer) As Object
         ' Values above 10 give "..."; s must not be negative.
         If s > 10 Then Return "..."
-        Dim ts As String = ""
         Dim ss(10) As String
         ss(0) = "零"
         ss(1) = "一"
@@ -609,8 +602,7 @@ Public Class KFUN
         ss(8) = "八"
         ss(9) = "九"
         ss(10) = "十"
-        ts = ss(s)
-        Return ts
+        Return ss(s)
     End Function
 
     Function F_TransCtN(ByVal Str As String) As Object
