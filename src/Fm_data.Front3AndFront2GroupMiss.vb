@@ -66,7 +66,7 @@ Partial Public Class Fm_data
             j13(14) = 4
             j13(15) = 0
         Else
-            For i = 1 To 11
+            For i = 1 To Balls
                 j13(i) = 0
                 j12(i) = 0
             Next

@@ -245,7 +245,7 @@ Partial Public Class Fm_data
         ElseIf str = "任选预测项总容错" Then
             S_JH_RC()
         ElseIf str = "一键中奖验证结果" Then
-            ' Datacode 0 is the 15-number game, as in F_CWH. Any other value takes the 11-number
+            ' Datacode 0 is the 15-number game (Balls = 15). Any other value takes the 11-number
             ' branch.
             If Datacode = 0 Then
                 S_YC_KeyaWard_155()
@@ -270,13 +270,7 @@ Partial Public Class Fm_data
 
         Dim wei As Integer
 
-        Dim rn As Integer = 0
-        ' rn is the highest number in the game, and shuzu is indexed by the number itself.
-        If Datacode = 0 Then
-            rn = 15
-        Else
-            rn = 11
-        End If
+        ' shuzu is indexed by the number itself, up to Balls, the highest number in the game.
         Dim str1a As String = ""
         Dim shuzu() As Integer
         Dim sarr() As String
@@ -290,7 +284,7 @@ Partial Public Class Fm_data
                 End If
             End If
         Next
-        ReDim shuzu(rn)
+        ReDim shuzu(Balls)
         ReDim sarr(2)
         ' Walks upward toward row 0. A match at row 10 counts rows 9 to 3, and a match at row 3
         ' counts rows 2 to 0.
@@ -311,7 +305,7 @@ Partial Public Class Fm_data
             End If
         Next
         ' 0 or 1 appearances is cold, exactly 2 is warm, and 3 or more is hot.
-        For u = 1 To rn
+        For u = 1 To Balls
             If shuzu(u) < 2 Then
                 ' A list that gets no number stays Nothing. Concatenation treats Nothing as an
                 ' empty string.
