@@ -438,7 +438,7 @@ Partial Public Class Fm_data
             Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(L).Style.BackColor = Color.Gainsboro
         Next
         L = 8 : Do : Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(L).Style.ForeColor = Color.Red : Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(L + 6 * 2).Style.ForeColor = Color.Red : L += 1 : Loop Until L > 13
-        ' Labels each group's columns 0 to 5 in the row added at 394.
+        ' Labels each group's columns 0 to 5 in the 统计期数 row added above.
         For L = 0 To 5
             Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(L + 2).Value = L.ToString
             Dgw_v.Rows(Dgw_v.RowCount - 1).Cells(L + 8).Value = L.ToString

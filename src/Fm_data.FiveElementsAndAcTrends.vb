@@ -124,7 +124,7 @@ Partial Public Class Fm_data
 
                 ' The ReDim size is discarded, because wx takes whatever array F_WX returns. That
                 ' array must hold exactly five entries, each 0 to 4, or the Num_ indexing here and
-                ' the loop at 182 go out of range.
+                ' the display loop below (For R1 = 0 To wx.Length - 1) go out of range.
                 ReDim wx(4), wx1(4) : wx = KFUN.F_WX(Opens_s, Wxs, 0)
 
                 ' Before the hit resets the gap, a gap at least as long as the stored maximum
