@@ -240,7 +240,7 @@ Partial Public Class Fm_data
         Dim c(5) As String
         c(0) = "10" : c(1) = "08" : c(2) = "09" : c(3) = "06" : c(4) = "11" : c(5) = "07"
         Dim hit(1) As String
-        Dim f, f1, f2 As String
+        Dim f1, f2 As String
         f1 = "971637852975256782366268934678429786512845873897585971679197267495245181594576275824678653678542757273832459"
         f2 = ""
         For I = 1 To f1.Length
@@ -260,8 +260,7 @@ Partial Public Class Fm_data
         Next
         hit(0) = hit(0) Mod 5
         hit(1) = hit(1) Mod 6
-        f = b(hit(0)) & " " & c(hit(1))
-        Return Trim(f)
+        Return Trim(b(hit(0)) & " " & c(hit(1)))
     End Function
 
     Function F_JH_Dan_155(ByVal str As String)
@@ -271,7 +270,7 @@ Partial Public Class Fm_data
         Dim c(7) As String
         c(0) = "12" : c(1) = "09" : c(2) = "15" : c(3) = "10" : c(4) = "08" : c(5) = "13" : c(6) = "11" : c(7) = "14"
         Dim hit(1) As Integer
-        Dim f, f1, f2 As String
+        Dim f1, f2 As String
         f1 = "63496962869846765947781893542585821244822499949668163249101221297237634456266683473836647524295038112458937133199573734132"
         f2 = ""
         For I = 1 To f1.Length
@@ -291,8 +290,7 @@ Partial Public Class Fm_data
         Next
         hit(0) = hit(0) Mod 7
         hit(1) = hit(1) Mod 8
-        f = b(hit(0)) & " " & c(hit(1))
-        Return Trim(f)
+        Return Trim(b(hit(0)) & " " & c(hit(1)))
     End Function
 
     Function F_JH_kuadu_A(ByVal str As String)  '	跨度
@@ -352,7 +350,7 @@ Partial Public Class Fm_data
         Dim b(5) As String
         b(0) = "2" : b(1) = "3" : b(2) = "6" : b(3) = "5" : b(4) = "4" : b(5) = "7"
         Dim c As String
-        Dim d, e As String
+        Dim d As String
         d = "568189753679451597659312685689781642452245997633594664823267879035712321689356497943578636597896215579716841974595874987225986496"
         c = ""
         For I = 1 To d.Length
@@ -366,9 +364,7 @@ Partial Public Class Fm_data
             hit = hit + Val(Mid(c, I, 1))
         Next
         hit = hit Mod 6
-        e = ""
-        e = b(hit)
-        Return e
+        Return b(hit)
     End Function
 
     Function F_JH_scat_B(ByVal str As String) As Object '散度
@@ -379,7 +375,7 @@ Partial Public Class Fm_data
         ' An 11-ball draw has a scatter of 1 to 7; b holds 1 to 5.
         b(0) = "3" : b(1) = "2" : b(2) = "5" : b(3) = "1" : b(4) = "4"
         Dim c As String
-        Dim d, e As String
+        Dim d As String
         d = "9116679272845788934593647112317886618857971447437685143949112174161896519551392868277133325917303333254253771135766"
         c = ""
         For I = 1 To d.Length
@@ -393,9 +389,7 @@ Partial Public Class Fm_data
             hit = hit + Val(Mid(c, I, 1))
         Next
         hit = hit Mod 5
-        e = ""
-        e = b(hit)
-        Return e
+        Return b(hit)
     End Function
 
 
@@ -642,7 +636,7 @@ Partial Public Class Fm_data
         Dim hit As Integer = 0
         Dim b(5) As String
         b(0) = "08" : b(1) = "11" : b(2) = "09" : b(3) = "06" : b(4) = "10" : b(5) = "07"
-        Dim f, f1, f2 As String
+        Dim f1, f2 As String
 
         f1 = "6979565454854332545748456167485975434548418967483564967862564632645978120154879562659463454632689713357946"
         f2 = ""
@@ -660,9 +654,7 @@ Partial Public Class Fm_data
         ' Mod 10 then Mod 6 folds remainders 6 to 9 onto 0 to 3, so b(0) to b(3) are twice as
         ' likely as b(4) and b(5).
         hit = hit Mod 6
-        f = ""
-        f = b(hit)
-        Return Trim(f)
+        Return Trim(b(hit))
     End Function
 
     Function F_JH_zhong_B(ByVal str As String)  '中位
@@ -671,7 +663,7 @@ Partial Public Class Fm_data
         Dim b(5) As String
         ' The middle number of an 11-ball draw is 03 to 09; b holds 04 to 09.
         b(0) = "06" : b(1) = "04" : b(2) = "08" : b(3) = "05" : b(4) = "09" : b(5) = "07"
-        Dim f, f1, f2 As String
+        Dim f1, f2 As String
 
         f1 = "2249751278198322598327622289367177196449449343194872203366929238323298691918891619571163575394981329796516814883234"
         f2 = ""
@@ -688,9 +680,7 @@ Partial Public Class Fm_data
         hit = hit Mod 10
         ' As in F_JH_zhong_A, Mod 10 then Mod 6 makes b(0) to b(3) twice as likely.
         hit = hit Mod 6
-        f = ""
-        f = b(hit)
-        Return Trim(f)
+        Return Trim(b(hit))
     End Function
     Function F_JH_cuwei_A(ByVal str As String)  '错位(直选试机号百位-1，十位-2，个位-3, 换行0。组选试机号-1，号码和值 和值求余6取值和法则表
         Dim I, J As Integer
@@ -777,10 +767,9 @@ Partial Public Class Fm_data
         b(0) = "04" : b(1) = "03" : b(2) = "02" : b(3) = "05" : b(4) = "01"
         Dim c(4) As String
         c(0) = "13" : c(1) = "12" : c(2) = "15" : c(3) = "11" : c(4) = "14"
-        Dim f, f1, f2 As String
+        Dim f1, f2 As String
         f1 = "545157521984678646456985465445465911687872687165943265451575278638745469165547829715497327985487682687165943295"
         f2 = ""
-        f = ""
         For I = 1 To f1.Length
             For J = 1 To str.Length
                 If J > I Then
@@ -801,8 +790,7 @@ Partial Public Class Fm_data
         f2 = KFUN.F_sortstr(f2, 1)
         ' Characters 1-2 and 4-5 are taken, which relies on the F_sortstr result keeping the "nn
         ' nn" layout.
-        f = Mid(f2, 1, 2) & "/" & Mid(f2, 4, 2)
-        Return Trim(f)
+        Return Trim(Mid(f2, 1, 2) & "/" & Mid(f2, 4, 2))
     End Function
 
     Function F_JH_swpd_B(ByVal str As String) '首/尾
@@ -814,9 +802,8 @@ Partial Public Class Fm_data
         b(0) = "02" : b(1) = "04" : b(2) = "01" : b(3) = "05" : b(4) = "03"
         Dim c(4) As String
         c(0) = "10" : c(1) = "08" : c(2) = "11" : c(3) = "07" : c(4) = "09"
-        Dim f, f1, f2 As String
+        Dim f1, f2 As String
         f1 = "377636832174824196268252549829648327139495847947429642787249853657531422896815597734712233853648462371285"
-        f = ""
         f2 = ""
         For I = 1 To f1.Length
             For J = 1 To str.Length
@@ -836,8 +823,7 @@ Partial Public Class Fm_data
         Next
         f2 = b(a(0)) & " " & c(a(1))
         f2 = KFUN.F_sortstr(f2, 1)
-        f = Mid(f2, 1, 2) & "/" & Mid(f2, 4, 2)
-        Return Trim(f)
+        Return Trim(Mid(f2, 1, 2) & "/" & Mid(f2, 4, 2))
     End Function
 
     Function F_JH_jrb_A(ByVal str As String)
