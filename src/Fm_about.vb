@@ -17,25 +17,21 @@ Public Class Fm_about
         L_reg.Select()
     End Sub
 
-    Private Sub Link_email_LinkClicked_1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Link_email.LinkClicked
+    Private Sub Link_email_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Link_email.LinkClicked
         ' The target is fixed here, not read from the link's text, so change both together.
-        Dim url As String = "mailto:contact@lotterytools.example"
-        S_openUrl(url)
+        S_openUrl("mailto:contact@lotterytools.example")
     End Sub
 
     Private Sub Link_web_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Link_web.LinkClicked
-        Dim url As String = "http://www.lotterytools.example"
-        S_openUrl(url)
+        S_openUrl("http://www.lotterytools.example")
     End Sub
 
     Private Sub Link_taobao_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Link_taobao.LinkClicked
-        Dim url As String = "http://taobao.lotterytools.example"
-        S_openUrl(url)
+        S_openUrl("http://taobao.lotterytools.example")
     End Sub
 
     Private Sub Link_paipai_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        Dim url As String = "http://paipai.lotterytools.example/12345678"
-        S_openUrl(url)
+        S_openUrl("http://paipai.lotterytools.example/12345678")
     End Sub
 
     Private Sub S_openUrl(ByVal url As String)
