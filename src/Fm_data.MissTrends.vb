@@ -5,7 +5,7 @@ Imports System.Data.SqlClient
 Partial Public Class Fm_data
     Inherits System.Windows.Forms.Form
 
-    Dim KM As Integer
+    Dim KM As Integer = -1
     '////////////////////////////////////////////////////////////////////////////////////
     Private Sub S_zs_yl()
         '遗漏

@@ -110,6 +110,33 @@ Public Class DataWindowTests
         Next
     End Sub
 
+    ' 开奖遗漏 shows ● on the drawn numbers and elsewhere the draws since the number last came, all
+    ' draws counted; 遗漏总值 sums the drawn numbers' gaps before the draw. 次数→ counts the shown
+    ' hits, 历史最大遗漏 the longest gap a hit ended.
+    <Theory>
+    <InlineData("华东15选5", 15)>
+    <InlineData("广西11选5", 11)>
+    Public Sub MissTrendCountsTheDrawsSinceEachNumberCame(ByVal lot As String, ByVal balls As Integer)
+        Dim v As DataGridView = F_view(F_open(lot), "开奖遗漏")
+        Assert.Equal(50 + 4, v.RowCount)
+        Dim last(balls), count(balls), most(balls) As Integer
+        For i As Integer = 1 To 120
+            Dim x As Integer() = F_nums(i, balls), sum As Integer = 0
+            For Each n As Integer In x
+                sum += i - 1 - last(n) : most(n) = Math.Max(most(n), i - 1 - last(n)) : last(n) = i
+                If i > 70 Then count(n) += 1
+            Next
+            If i <= 70 Then Continue For
+            Assert.Equal({F_issue(i, balls), sum.ToString}, {F_cell(v, i - 71, 0), F_cell(v, i - 71, 2)})
+            For n As Integer = 1 To balls
+                Assert.Equal(If(x.Contains(n), "●", (i - last(n)).ToString), F_cell(v, i - 71, n + 2))
+            Next
+        Next
+        For n As Integer = 1 To balls
+            Assert.Equal({count(n).ToString, most(n).ToString}, {F_cell(v, v.RowCount - 2, n + 2), F_cell(v, v.RowCount - 1, n + 2)})
+        Next
+    End Sub
+
     ' 号码次数 counts over every draw: per number its hits, longest ended absence and current absence.
     <Theory>
     <InlineData("华东15选5", 15)>
